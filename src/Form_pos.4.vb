@@ -1,0 +1,211 @@
+Partial Public Class Form_pos
+    Inherits System.Windows.Forms.Form
+
+    Public Function SetupPanel_GS(ByVal VarObj As Object) As Object
+
+        Static Rch, ListCount As Object
+        ' Counts calls for the life of the form. The first call (0) sizes the table, and later
+        ' calls replace the cells built earlier, so rows and cols must stay the same between
+        ' calls.
+        Static Page As Object = 0
+
+        Dim TLPobj, TableSize, GoodsKBBtn, BackColor, GoodsSQL, GSData, GSn, ItemSn, GSName, PriceStr, TpanelName, rows, cols, FillMode, ShowCount, ColorKey, ColorMode, RowHight, ColWidth, LineHight, LabelPos, StartRow, BtnNum, TagStr, btnFont, btnGrid, btn_up, btn_np, btn_end As Object
+        Dim LBLO As System.Windows.Forms.Label
+        Dim I, J, StartPos As Integer
+        Dim StratupW, StratupH As Single
+        Dim tpanel As System.Windows.Forms.Panel
+        Dim btnPadding As System.Windows.Forms.Padding
+        Dim FixPos As System.Drawing.Point
+
+        TLPobj = VarObj("TLPobj")
+        TableSize = VarObj("tableSize")
+        rows = VarObj("rows")
+        cols = VarObj("cols")
+        FillMode = VarObj("FillMode")
+        StartRow = Val(VarObj("Page"))
+        GSn = Val(VarObj("SN"))
+
+
+        BackColor = Nothing
+
+
+        RowHight = CSng(Math.Floor(TableSize.Height / rows))
+        ColWidth = CSng(Math.Floor(TableSize.Width / cols))
+        ShowCount = 32
+        GoodsKBBtn = "goods"
+        TagStr = ""
+        StratupW = 2.0
+        StratupH = 2.0
+
+        btnFont = New System.Drawing.Font("", 12)
+        btn_up = Me.Button_gs_up
+        btn_np = Me.Button_gs_np
+        btn_end = Me.Button_gs_end
+        btnPadding = New System.Windows.Forms.Padding(1, 1, 1, 1)
+        btnGrid = btnPadding
+        If GSn > 0 Then
+            TagStr = " WHERE ca_sn=" & GSn
+        End If
+        If Page = 0 Then
+            TLPobj.RowCount = rows
+            TLPobj.ColumnCount = cols
+            TLPobj.CellBorderStyle = 0
+            TLPobj.RowStyles.Clear()
+            TLPobj.ColumnStyles.Clear()
+            For I = 0 To rows - 1
+                TLPobj.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, RowHight))
+                StratupH = StratupH + (RowHight + TLPobj.CellBorderStyle)
+            Next
+            For J = 0 To cols - 1
+                TLPobj.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, ColWidth))
+                StratupW = StratupW + (ColWidth + TLPobj.CellBorderStyle)
+            Next
+
+        End If
+
+
+
+
+        GoodsSQL = "SELECT count(*) FROM " & GoodsKBBtn & TagStr
+        Rch = objMysql.query_mysql(GoodsSQL, "one", MsgBoxResult.No)
+        ' Pages hold 32 goods, rounded up, so 70 goods give 3 pages. An empty result still counts
+        ' as one page.
+        ListCount = CSng(Math.Ceiling(Rch / ShowCount))
+        If ListCount = 0 Then ListCount = 1
+
+        btn_end.tag = ListCount
+
+        ' Page numbers are 1-based, and anything out of range falls back to page 1. Page 3 starts
+        ' at offset (3-1)*32 = 64.
+        If StartRow > 1 And StartRow <= ListCount Then
+            StartPos = (StartRow - 1) * ShowCount
+        Else
+            StartRow = 1
+            StartPos = 0
+        End If
+        GoodsSQL = "SELECT * FROM " & GoodsKBBtn & TagStr & " ORDER BY gs_id " & " LIMIT " & StartPos & "," & ShowCount
+        GSData = objMysql.query_mysql(GoodsSQL, "all", MsgBoxResult.No)
+        ColorKey = Val(FillMode)
+        ' -2 colours each cell from MyColorData by its 0-based position. A value of 0 or more uses
+        ' one colour keyed by FillMode. Other values keep the default colour.
+        Select Case ColorKey
+            Case -2
+                ColorMode = 1
+            Case Is > -1
+                BackColor = MyColorData(FillMode)
+                ColorMode = 2
+            Case Else
+                ColorMode = 0
+        End Select
+        BtnNum = 0
+        ' The name label takes the top two thirds and the price label starts below it. A 60-pixel
+        ' row gives LineHight 20 and puts the price at y 40.
+        LineHight = Int(RowHight / 3)
+        FixPos = New System.Drawing.Point(1, LineHight * 2)
+        LabelPos = FixPos
+        For I = 0 To rows - 1
+            For J = 0 To cols - 1
+
+                If BtnNum < GSData.Count Then
+                    GSName = GSData(BtnNum)("gs_name")
+                    ItemSn = GSData(BtnNum)("gs_sn")
+                    PriceStr = GSData(BtnNum)("gs_price0")
+                Else
+
+                    GSName = ""
+                    ItemSn = 0
+                    PriceStr = ""
+
+                End If
+                BtnNum = BtnNum + 1
+                TpanelName = "btn" & BtnNum
+                ' This must run before the new panel is added, so the old panel with the same name
+                ' is gone. It relies on the first call having added every cell.
+                If Page > 0 Then
+                    TLPobj.Controls(TpanelName).Dispose()
+                End If
+
+                tpanel = New System.Windows.Forms.Panel
+                tpanel.Name = TpanelName
+                tpanel.Width = ColWidth
+                tpanel.Height = RowHight
+                tpanel.Margin = btnGrid
+                If ColorMode = 2 Then
+                    tpanel.BackColor = BackColor
+                ElseIf ColorMode = 1 Then
+                    tpanel.BackColor = MyColorData(BtnNum - 1)
+                End If
+                If Not ItemSn = 0 Then
+                    tpanel.Font = btnFont
+                    tpanel.Cursor = System.Windows.Forms.Cursors.Hand
+                    tpanel.AutoSize = False
+                    ' Fields are joined by PipeStr. Both labels carry the same tag, so a click on
+                    ' either reports the item.
+                    tpanel.Tag = ItemSn & PipeStr & GSName & PipeStr & PriceStr
+
+                    LBLO = New System.Windows.Forms.Label
+                    LBLO.Name = TpanelName & "L1"
+                    LBLO.Width = tpanel.Width
+                    LBLO.Height = LineHight * 2
+                    LBLO.AutoSize = False
+                    LBLO.AutoEllipsis = True
+                    LBLO.Text = GSName
+                    LBLO.Tag = tpanel.Tag
+                    AddHandler LBLO.Click, AddressOf GoodsKbFunc
+                    tpanel.Controls.Add(LBLO)
+
+                    LBLO = New System.Windows.Forms.Label
+                    LBLO.Location = LabelPos
+                    LBLO.Name = TpanelName & "L2"
+                    LBLO.Width = tpanel.Width
+                    LBLO.Text = "$ " & PriceStr
+                    LBLO.Tag = tpanel.Tag
+                    AddHandler LBLO.Click, AddressOf GoodsKbFunc
+                    tpanel.Controls.Add(LBLO)
+                End If
+
+
+                TLPobj.Controls.Add(tpanel, J, I)
+
+
+            Next
+
+        Next
+        If Page = 0 Then
+            ' The size is 2 pixels plus each row or column size plus the border width.
+            TLPobj.Size = New System.Drawing.Size(StratupW, StratupH)
+        End If
+
+        If StartRow = 1 And StartRow = ListCount Then
+            btn_up.Tag = 0
+            btn_np.Tag = 0
+            btn_up.Enabled = False
+            btn_np.Enabled = False
+        ElseIf StartRow = 1 Then
+            ' On page 1 the up button stays disabled but keeps the last page as its target.
+            btn_up.Tag = ListCount
+            btn_up.Enabled = False
+            btn_np.Tag = StartRow + 1
+            btn_np.Enabled = True
+        Else
+            btn_up.Tag = StartRow - 1
+            btn_up.Enabled = True
+            If StartRow = ListCount Then
+                btn_np.Tag = 1
+                btn_np.Enabled = False
+            Else
+                btn_np.Tag = StartRow + 1
+                btn_np.Enabled = True
+            End If
+        End If
+        Page = Page + 1
+        ' Stores the clamped page so later calls see the page actually shown.
+        GS_SetData("Page") = StartRow
+        RunPosKeyFunc("ChgFocus")
+
+        Return ""
+
+    End Function
+
+
+End Class
