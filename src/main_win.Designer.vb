@@ -135,7 +135,6 @@ Partial Class main_win
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.AutoSize = True
         Me.ClientSize = New System.Drawing.Size(1024, 712)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.MenuStrip1)
