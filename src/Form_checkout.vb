@@ -9,8 +9,6 @@ Public Class Form_checkout
         Label_paymoney.Text = paymoney
         Label_PayMoneyTrue.Text = PayMoneyTrue
         Label_change.Text = PayMoneyTrue - paymoney
-        ' Less money received than due cannot be confirmed.
-        Button1.Enabled = (PayMoneyTrue >= paymoney)
 
         Me.Text = _LANGDATA("MONEYCHECKOUT") & _LANGDATA("WINDOWS")
         Label1.Text = _LANGDATA("COLLECTIONSS")

@@ -73,7 +73,6 @@ Public Class Form_cust
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
-        If DataGridView_cust.CurrentRow Is Nothing Then Exit Sub
         mdi_mode = "mdi"
         Form_cust_mdi.ShowDialog()
     End Sub

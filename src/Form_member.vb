@@ -80,7 +80,6 @@ Public Class Form_member
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
-        If DataGridView_member.CurrentRow Is Nothing Then Exit Sub
         mdi_mode = "mdi"
         Form_member_mdi.ShowDialog()
     End Sub

@@ -122,7 +122,7 @@ Partial Public Class Form_pos
                 ' This must run before the new panel is added, so the old panel with the same name
                 ' is gone. It relies on the first call having added every cell.
                 If Page > 0 Then
-                    TLPobj.Controls(TpanelName).Dispose()
+                    TLPobj.Controls.Item(TpanelName).Dispose()
                 End If
 
                 tpanel = New System.Windows.Forms.Panel

@@ -102,7 +102,7 @@ Partial Public Class Form_pos
                     ' On later calls, the button with the same name from the previous page is
                     ' disposed before its replacement is added. This relies on the rows and cols
                     ' being the same as on the first call.
-                    TLPobj.Controls(Btnstr).Dispose()
+                    TLPobj.Controls.Item(Btnstr).Dispose()
                 End If
                 cellbutton = New Button
                 cellbutton.Name = Btnstr

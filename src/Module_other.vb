@@ -4,7 +4,7 @@ Module Module_other
 
     Function SchGoods(ByVal GoodsSn, ByVal mode)
         Dim obj_rs
-        Dim result = ""
+        Dim result As Object = ""
         Dim sch_str = ""
         Dim col
         ' Any mode other than "SN" searches by internal ID.

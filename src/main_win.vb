@@ -85,6 +85,7 @@ Public Class main_win
         ToolStripMenuItem_readme.Text = _LANGDATA("ABOUT")                                   '說明
         Me.ToolStripMenuItem_about.Text = _LANGDATA("ABOUTPROG")
         upd_menu(0)
+        Form_login.MdiParent = Me   '先設定母視窗: Mono 在 Load 中才設定時會重建視窗
         Form_login.Show()                        '登入視窗
         Form_login.Focus()
         SetGcmSel("", "", "init")
@@ -154,6 +155,7 @@ Public Class main_win
 
     '---後端副程式
     Private Function OpenMyChildren(ByVal FromObj)
+        FromObj.MdiParent = Me
         FromObj.Show()
         FromObj.Focus()
         CloseMyChildren(FromObj)    'close 其他子視窗

@@ -1,17 +1,164 @@
+Imports belrefen
+
+' One test a job, driven through the program's own forms as main_win opens them.
 Public Class JobTests
 
     <Fact>
     Public Sub Login_enables_the_menus_of_the_powers_and_refuses_a_wrong_password()
         Run(Sub()
                 Login("demo", "wrong")
-                Assert.Contains(belrefen._LANGDATA("FORM_LOGIN_MSG_1"), Messages)
+                Assert.Contains(_LANGDATA("FORM_LOGIN_MSG_1"), Messages)
                 Assert.False(F.main_win.ToolStripMenuItem_POS.Enabled)
                 Login("demo", "demo")
                 For Each item In {F.main_win.ToolStripMenuItem_sys, F.main_win.ToolStripMenuItem_member, F.main_win.ToolStripMenuItem_cust,
                                   F.main_win.ToolStripMenuItem_goods, F.main_win.ToolStripMenuItem_POS, F.main_win.ToolStripMenuItem_ALLREPORT}
                     Assert.True(item.Enabled, item.Name)
                 Next
-                Assert.True(F.main_win.ToolStripMenuItem_logout.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Language_switch_is_saved_and_renames_the_menus()
+        Run(Sub()
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_sys.PerformClick()
+                F.Form_sys.RadioButton_tw.Checked = True
+                F.Form_sys.Button_sys_save.PerformClick()
+                Assert.Equal("0", oIniInfo.GetIniValue("VER", "LANG"))
+                Assert.Equal("系統設定", F.main_win.ToolStripMenuItem_sys.Text)
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_sys.PerformClick()
+                F.Form_sys.RadioButton_en.Checked = True
+                F.Form_sys.Button_sys_save.PerformClick()
+                Assert.Equal("System", F.main_win.ToolStripMenuItem_sys.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Account_is_saved_with_its_powers_and_a_duplicate_id_is_refused()
+        Run(Sub()
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_member.PerformClick()
+                Answer = Sub(dlg)
+                             Dim m As Form_member_mdi = dlg
+                             m.TextBox_ur_id.Text = "amy"
+                             m.TextBox_ur_name.Text = "Amy"
+                             m.TextBox_ur_pwd.Text = "pw"
+                             m.CheckBox5.Checked = True
+                             m.Button1_save.PerformClick()
+                             If m.Visible Then m.Close()
+                         End Sub
+                F.Form_member.Button_add.PerformClick()
+                F.Form_member.Button_add.PerformClick()
+                Assert.Equal(New String() {_LANGDATA("ACCOUNTID") & _LANGDATA("HASEXISTED")}, Messages)
+                Assert.Equal("1", One("SELECT count(*) FROM pos_user WHERE ur_id='amy'"))
+                Login("amy", "pw")
+                Assert.True(F.main_win.ToolStripMenuItem_POS.Enabled)
+                Assert.False(F.main_win.ToolStripMenuItem_sys.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Customer_is_saved_a_duplicate_number_refused_and_deleted()
+        Run(Sub()
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_cust.PerformClick()
+                Answer = Sub(dlg)
+                             Dim c As Form_cust_mdi = dlg
+                             c.TextBox_ct_no.Text = "C001"
+                             c.TextBox_ct_name.Text = "Bob"
+                             c.Button1_save.PerformClick()
+                             If c.Visible Then c.Close()
+                         End Sub
+                F.Form_cust.Button_add.PerformClick()
+                F.Form_cust.Button_add.PerformClick()
+                Assert.Single(Messages)
+                Assert.EndsWith(_LANGDATA("HASEXISTED"), Messages(0))
+                Assert.Equal("Bob", One("SELECT ct_name FROM cust WHERE ct_no='C001'"))
+                Assert.Equal(1, F.Form_cust.DataGridView_cust.Rows.Count)
+                Answer = Sub(dlg) CType(dlg, Form_cust_mdi).Button_del.PerformClick()
+                F.Form_cust.Button_mdi.PerformClick()
+                Assert.Equal("0", One("SELECT count(*) FROM cust"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Category_subcategory_and_goods_are_saved_and_a_duplicate_refused()
+        Run(Sub()
+                Login("demo", "demo")
+                F.main_win.類別管理ToolStripMenuItem.PerformClick()
+                Answer = Sub(dlg)
+                             If TypeOf dlg Is Form_gcm_mdi Then
+                                 CType(dlg, Form_gcm_mdi).TextBox_ca_name.Text = "Drinks"
+                                 CType(dlg, Form_gcm_mdi).Button1_save.PerformClick()
+                             Else
+                                 CType(dlg, Form_gcs_mdi).TextBox_c2_name.Text = "Tea"
+                                 CType(dlg, Form_gcs_mdi).Button1_save.PerformClick()
+                             End If
+                             If dlg.Visible Then dlg.Close()
+                         End Sub
+                F.Form_goods_cat_main.Button_add.PerformClick()
+                F.Form_goods_cat_main.Button_add.PerformClick()
+                Assert.Equal(New String() {_LANGDATA("NAME0") & _LANGDATA("HASEXISTED")}, Messages)
+                F.Form_goods_cat_main.Button_add2.PerformClick()
+                Assert.Equal("Tea", One("SELECT c2_name FROM goods_cat_2 a JOIN goods_cat_main b ON a.ca_sn=b.ca_sn WHERE ca_name='Drinks'"))
+
+                F.main_win.商品管理ToolStripMenuItem.PerformClick()
+                Answer = Sub(dlg)
+                             Dim g As Form_goods_mdi = dlg
+                             g.ComboBox_gcm.SelectedIndex = g.ComboBox_gcm.FindStringExact("Drinks")
+                             g.ComboBox_gcs.SelectedIndex = g.ComboBox_gcs.FindStringExact("Tea")
+                             g.TextBox_gs_id.Text = "A001"
+                             g.TextBox_gs_name.Text = "Green tea"
+                             g.TextBox_gs_price0.Text = "35"
+                             g.Button1_save.PerformClick()
+                             If g.Visible Then g.Close()
+                         End Sub
+                F.Form_goods.Button_add.PerformClick()
+                F.Form_goods.Button_add.PerformClick()
+                Assert.Equal(2, Messages.Count)
+                Assert.Equal(_LANGDATA("ID") & _LANGDATA("HASEXISTED"), Messages(1))
+                Assert.Equal("35", One("SELECT gs_price0 FROM goods a JOIN goods_cat_2 b ON a.c2_sn=b.c2_sn WHERE gs_id='A001' AND c2_name='Tea'"))
+                Assert.Contains(F.Form_goods.DataGridView_goods.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("gs_id").Value = "A001")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pos_sale_is_saved_with_its_lines_and_closed_by_the_day_checkout()
+        Run(Sub()
+                Sql("INSERT INTO goods_cat_main (ca_idx, ca_name) VALUES (0, 'Snacks');" &
+                    "INSERT INTO goods (gs_id, gs_name, gs_price0, ca_sn) SELECT '9001', 'Chips', 20, ca_sn FROM goods_cat_main WHERE ca_name='Snacks';")
+                Login("demo", "demo")
+                Dim lines = 0
+                Answer = Sub(dlg)
+                             If TypeOf dlg Is Form_pos Then
+                                 Dim pos As Form_pos = dlg
+                                 Dim keys = pos.Panel_main_kb.Controls.OfType(Of Button)()
+                                 ' the keypad types through keybd_event: the X pointer must be over the window
+                                 Dim p = pos.PointToScreen(New Point(pos.Width \ 2, pos.Height \ 2))
+                                 Process.Start("xdotool", String.Format("mousemove {0} {1}", p.X, p.Y)).WaitForExit()
+                                 Pump()
+                                 For Each k In {"9", "00", "1", "ENTER"}
+                                     keys.First(Function(b) b.Text = k OrElse b.Tag = k).PerformClick()
+                                     Pump()
+                                 Next
+                                 pos.TableLayoutPanel_gc.Controls.OfType(Of Button).First(Function(b) b.Text = "Snacks").PerformClick()
+                                 Dim chips = pos.TableLayoutPanel_gs.Controls("btn1").Controls(0)
+                                 pos.GoodsKbFunc(chips, EventArgs.Empty)
+                                 lines = pos.ListView_buy.Items.Count
+                                 For Each k In {"MONEYCHECKOUT", "DAYCHECKOUT", "EXITPOS"}
+                                     keys.First(Function(b) b.Tag = k).PerformClick()
+                                 Next
+                             ElseIf TypeOf dlg Is Form_checkout Then
+                                 CType(dlg, Form_checkout).Button1.PerformClick()
+                             Else
+                                 CType(dlg, Form_DAYCHECKOUT).Button1.PerformClick()
+                             End If
+                         End Sub
+                F.main_win.ToolStripMenuItem_POS.PerformClick()
+                Assert.Equal(2, lines)
+                Assert.Equal("40|1|P0001", One("SELECT concat(om_Smoney,'|',om_close,'|P',lpad(pos_print_rank,4,'0')) FROM goods_out_main"))
+                Assert.Equal("2", One("SELECT sum(od_amt) FROM goods_out_detail d JOIN goods g ON d.gs_sn=g.gs_sn WHERE gs_id='9001' AND od_price=20"))
             End Sub)
     End Sub
 

@@ -8,6 +8,8 @@ Imports MySql.Data.MySqlClient
 ' them), against the database belrefen_test made anew from schema.sql, with main_win shown as at start.
 Public Module Ui
     Public Messages As New List(Of String)
+    ' What the window messages threw (the program itself would stop on it).
+    Public Crashes As New List(Of Exception)
     ' Gets each modal window that opens (message boxes are recorded and answered Yes or OK by default).
     Public Answer As Action(Of Form)
 
@@ -38,15 +40,21 @@ Public Module Ui
         Dim done As New ManualResetEventSlim
         Work.Add(Sub()
                      Messages.Clear()
+                     Crashes.Clear()
                      Answer = Nothing
                      Try
                          steps()
+                         Pump(100)
                      Catch ex As Exception
                          failure = ex
                      End Try
+                     If Crashes.Count > 0 Then failure = Crashes(0)
+                     For Each form In OpenForms().Where(Function(x) x.Modal)
+                         form.Close()
+                     Next
                      done.Set()
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI steps hang")
+        If Not done.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("UI steps hang")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -57,6 +65,7 @@ Public Module Ui
         belrefen.oIniInfo.MdiIniValue("VER", "LANG", 2)
         Sql("DROP DATABASE IF EXISTS belrefen_test; CREATE DATABASE belrefen_test CHARACTER SET utf8;", "")
         Sql(IO.File.ReadAllText("schema.sql"), "belrefen_test")
+        AddHandler Application.ThreadException, Sub(sender, e) Crashes.Add(e.Exception)
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, AddressOf AnswerDialogs
         timer.Start()
@@ -80,12 +89,22 @@ Public Module Ui
     End Function
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        For Each form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+        Answered.RemoveWhere(Function(x) Not x.Visible)
+        For Each form In OpenForms()
             If Not form.Visible OrElse Not form.Modal OrElse Answered.Contains(form) Then Continue For
             Answered.Add(form)
             Dim text = form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If text Is Nothing Then
-                If Answer IsNot Nothing Then Answer(form)
+                ' posted, so that the timer ticks again for the windows the answer opens
+                Dim answerNow = Answer, dialog = form
+                If answerNow IsNot Nothing Then form.BeginInvoke(New Action(Sub()
+                                                                             Try
+                                                                                 answerNow(dialog)
+                                                                             Catch ex As Exception
+                                                                                 Crashes.Add(ex)
+                                                                                 dialog.Close()
+                                                                             End Try
+                                                                         End Sub))
             Else
                 Messages.Add(text.GetValue(form))
                 Dim buttons = form.Controls.OfType(Of Button)()
@@ -96,6 +115,15 @@ Public Module Ui
             Exit For
         Next
     End Sub
+
+    ' Mono's Application.OpenForms loses forms once a modal one closes: its window table does not.
+    Private Function OpenForms() As List(Of Form)
+        Dim windows As Hashtable = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").
+            GetField("windows", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        SyncLock windows
+            Return windows.Keys.Cast(Of IntPtr).Select(Function(h) TryCast(Control.FromHandle(h), Form)).Where(Function(x) x IsNot Nothing).ToList()
+        End SyncLock
+    End Function
 
     ' Lets queued window messages (timers, X events) run for a while.
     Public Sub Pump(Optional ByVal ms As Integer = 300)
