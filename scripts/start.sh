@@ -5,5 +5,6 @@ set -e
 cd "$(dirname "$0")/.."
 dotnet build src/belrefen.vbproj
 bash scripts/db.sh
+bash scripts/printer.sh
 cd src/bin/Debug/net48
 MONO_IOMAP=all exec mono belrefen.exe "$@"

@@ -62,7 +62,7 @@ Partial Public Class Form_pos
     ''' </summary>
     Public G_CS_MODE = 0
     Public GC_SetData As New Dictionary(Of String, Object)
-    Public GS_SetData As New Dictionary(Of String, Object)
+    Public GS_SetData As New Dictionary(Of String, Object) From {{"SN", 0}}
 
     ''' <summary>
     ''' Every WithEvents control below is Nothing until InitializeComponent runs, so nothing may

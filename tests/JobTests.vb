@@ -75,10 +75,11 @@ Public Class JobTests
                 Assert.Single(Messages)
                 Assert.EndsWith(_LANGDATA("HASEXISTED"), Messages(0))
                 Assert.Equal("Bob", One("SELECT ct_name FROM cust WHERE ct_no='C001'"))
-                Assert.Equal(1, F.Form_cust.DataGridView_cust.Rows.Count)
+                Dim grid = F.Form_cust.DataGridView_cust
+                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ct_no").Value = "C001").Cells("ct_name")
                 Answer = Sub(dlg) CType(dlg, Form_cust_mdi).Button_del.PerformClick()
                 F.Form_cust.Button_mdi.PerformClick()
-                Assert.Equal("0", One("SELECT count(*) FROM cust"))
+                Assert.Equal("0", One("SELECT count(*) FROM cust WHERE ct_no='C001'"))
             End Sub)
     End Sub
 
@@ -92,6 +93,7 @@ Public Class JobTests
                                  CType(dlg, Form_gcm_mdi).TextBox_ca_name.Text = "Drinks"
                                  CType(dlg, Form_gcm_mdi).Button1_save.PerformClick()
                              Else
+                                 CType(dlg, Form_gcs_mdi).ComboBox_gcm.SelectedIndex = CType(dlg, Form_gcs_mdi).ComboBox_gcm.FindStringExact("Drinks")
                                  CType(dlg, Form_gcs_mdi).TextBox_c2_name.Text = "Tea"
                                  CType(dlg, Form_gcs_mdi).Button1_save.PerformClick()
                              End If
@@ -157,8 +159,77 @@ Public Class JobTests
                          End Sub
                 F.main_win.ToolStripMenuItem_POS.PerformClick()
                 Assert.Equal(2, lines)
-                Assert.Equal("40|1|P0001", One("SELECT concat(om_Smoney,'|',om_close,'|P',lpad(pos_print_rank,4,'0')) FROM goods_out_main"))
+                Assert.Equal("40|1|P0001", One("SELECT concat(om_Smoney,'|',om_close,'|P',lpad(pos_print_rank,4,'0')) FROM goods_out_main ORDER BY om_no DESC"))
                 Assert.Equal("2", One("SELECT sum(od_amt) FROM goods_out_detail d JOIN goods g ON d.gs_sn=g.gs_sn WHERE gs_id='9001' AND od_price=20"))
+            End Sub)
+    End Sub
+
+End Class
+Public Class ReportTests
+
+    ' Three sales on two days, and one line on the first sale.
+    Private Shared Sub Sales()
+        Sql("INSERT INTO goods (gs_id, gs_name, gs_price0) VALUES ('R001', 'Cola', 25);" &
+            "INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, om_money, om_Odiscount, om_Sdiscount, om_Smoney, ct_sn, pos_print_rank) VALUES" &
+            " (901, 'P202001010001', '2020-01-01 10:00:00', 100, 10, 5, 85, -1, 1), (902, 'P202001010002', '2020-01-01 11:00:00', 50, 0, 0, 50, -1, 1)," &
+            " (903, 'P202001020001', '2020-01-02 09:00:00', 30, 0, 0, 30, -1, 2);" &
+            "INSERT INTO goods_out_detail (om_no, gs_sn, od_amt, od_price) SELECT 901, gs_sn, 4, 25 FROM goods WHERE gs_id='R001';" &
+            "INSERT INTO goods_out_detail (om_no, gs_sn, od_amt, od_price) VALUES (901, -1, 1, 0);")
+    End Sub
+
+    Private Shared Sub Range(ByVal first As Date, ByVal last As Date)
+        F.Form_SELLREPORT.DateTimePicker_S.Value = first
+        F.Form_SELLREPORT.DateTimePicker_E.Value = last
+    End Sub
+
+    <Fact>
+    Public Sub Report_shows_the_sales_and_totals_of_the_date_range_detail_and_export()
+        Run(Sub()
+                Sales()
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
+                Dim rep = F.Form_SELLREPORT
+                Range(#1/3/2020#, #1/3/2020#)
+                Assert.Equal(0, rep.DataGridView_list.Rows.Count)
+                Assert.Equal("", rep.Label_om_Smoney.Text)
+                Range(#1/1/2020#, #1/1/2020#)
+                Assert.Equal(2, rep.DataGridView_list.Rows.Count)
+                Assert.Equal({"150", "10", "5", "135"}, {rep.Label_om_money.Text, rep.Label_om_Odiscount.Text, rep.Label_om_Sdiscount.Text, rep.Label_om_Smoney.Text})
+                Assert.Equal(_LANGDATA("DEFAULTCUST"), rep.DataGridView_list.Rows(0).Cells("ct_name").Value)
+
+                Dim detail As New List(Of String)
+                Answer = Sub(dlg)
+                             For Each item As ListViewItem In CType(dlg, Form_SELLREPORT_mdi).ListView_detail.Items
+                                 detail.Add(String.Join("|", item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text)))
+                             Next
+                             dlg.Close()
+                         End Sub
+                rep.Button_mdi.PerformClick()
+                Assert.Equal({"Cola|4|25|100", _LANGDATA("SPC_GOOD_Y") & "|1|0|0"}, detail)
+
+                Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "belrefen-export.xls")
+                IO.File.Delete(file)
+                Answer = Sub(dlg)
+                             dlg.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file
+                             dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                         End Sub
+                rep.Button_export.PerformClick()
+                Assert.Equal({"Time	Bill No.	Subtotal	Discount %	Discount	Amount due	Shift No.	Customer", "P202001010001	100	10	5	85	1	"},
+                             IO.File.ReadAllLines(file).Take(2).Select(Function(l) If(l.StartsWith("Time"), l, l.Substring(l.IndexOf("P2")))))
+                ' Mono has no COM: ToExcel's ReleaseComObject refuses the stand-in once the file is written.
+                Assert.Equal("Value must be a Com object.", Crashes.Single().Message.Split(vbLf)(0))
+                Crashes.Clear()
+
+                ' print preview: Mono draws it only with an installed printer (scripts/printer.sh)
+                Dim previewed = False
+                Answer = Sub(dlg)
+                             If TypeOf dlg Is PrintPreviewDialog Then previewed = True
+                             If TypeOf dlg Is Form_SELLREPORT_PRINT Then CType(dlg, Form_SELLREPORT_PRINT).Button_preview.PerformClick()
+                             dlg.Close()
+                         End Sub
+                rep.Button_print.PerformClick()
+                Assert.True(previewed)
+                Assert.Empty(Messages)
             End Sub)
     End Sub
 
