@@ -6,5 +6,6 @@ cd "$(dirname "$0")/.."
 dotnet build src/belrefen.vbproj
 bash scripts/db.sh
 bash scripts/printer.sh
+export FONTCONFIG_FILE=$PWD/scripts/fonts.conf
 cd src/bin/Debug/net48
 MONO_IOMAP=all exec mono belrefen.exe "$@"

@@ -35,6 +35,22 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub Config_dialog_saves_the_connection_that_the_next_start_uses()
+        Run(Sub()
+                oIniInfo.MdiIniValue("DB", "DATABASE", "nowhere")
+                Answer = Sub(dlg)
+                             CType(dlg, Form_config).TextBox_database.Text = "belrefen_test"
+                             CType(dlg, Form_config).Button1_save.PerformClick()
+                         End Sub
+                F.Form_config.ShowDialog()
+                Assert.Equal("3307", oIniInfo.GetIniValue("DB", "PORT"))
+                objMysql.Dispose_mysql()
+                objMysql.conn_mysql(0)
+                Assert.Equal("belrefen_test", One("SELECT DATABASE()"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Account_is_saved_with_its_powers_and_a_duplicate_id_is_refused()
         Run(Sub()
                 Login("demo", "demo")
@@ -131,7 +147,7 @@ Public Class JobTests
                 Sql("INSERT INTO goods_cat_main (ca_idx, ca_name) VALUES (0, 'Snacks');" &
                     "INSERT INTO goods (gs_id, gs_name, gs_price0, ca_sn) SELECT '9001', 'Chips', 20, ca_sn FROM goods_cat_main WHERE ca_name='Snacks';")
                 Login("demo", "demo")
-                Dim lines = 0
+                Dim lines = 0, openSales = ""
                 Answer = Sub(dlg)
                              If TypeOf dlg Is Form_pos Then
                                  Dim pos As Form_pos = dlg
@@ -148,9 +164,12 @@ Public Class JobTests
                                  Dim chips = pos.TableLayoutPanel_gs.Controls("btn1").Controls(0)
                                  pos.GoodsKbFunc(chips, EventArgs.Empty)
                                  lines = pos.ListView_buy.Items.Count
-                                 For Each k In {"MONEYCHECKOUT", "DAYCHECKOUT", "EXITPOS"}
+                                 For Each k In {"MONEYCHECKOUT", "CHECK_ACCOUNTS", "DAYCHECKOUT", "EXITPOS"}
                                      keys.First(Function(b) b.Tag = k).PerformClick()
                                  Next
+                             ElseIf TypeOf dlg Is Form_CHECK_ACCOUNTS Then
+                                 openSales = CType(dlg, Form_CHECK_ACCOUNTS).Label_money.Text
+                                 dlg.Close()
                              ElseIf TypeOf dlg Is Form_checkout Then
                                  CType(dlg, Form_checkout).Button1.PerformClick()
                              Else
@@ -159,6 +178,7 @@ Public Class JobTests
                          End Sub
                 F.main_win.ToolStripMenuItem_POS.PerformClick()
                 Assert.Equal(2, lines)
+                Assert.Equal(One("SELECT sum(om_Smoney) FROM goods_out_main WHERE om_close=1 AND om_close_date >= now() - INTERVAL 1 MINUTE"), openSales)
                 Assert.Equal("40|1|P0001", One("SELECT concat(om_Smoney,'|',om_close,'|P',lpad(pos_print_rank,4,'0')) FROM goods_out_main ORDER BY om_no DESC"))
                 Assert.Equal("2", One("SELECT sum(od_amt) FROM goods_out_detail d JOIN goods g ON d.gs_sn=g.gs_sn WHERE gs_id='9001' AND od_price=20"))
             End Sub)

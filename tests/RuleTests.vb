@@ -56,12 +56,20 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub Pos_totals_discounts_returns_and_customer_lookup()
+    Public Sub Pos_totals_discounts_returns_invoice_special_goods_and_customer_lookup()
         Run(Sub()
                 Sql("INSERT INTO cust (ct_no, ct_name) VALUES ('M01', 'May')")
                 Login("demo", "demo")
                 Dim seen As New List(Of String)
                 Answer = Sub(dlg)
+                             If TypeOf dlg Is Form_EnKb Then
+                                 ' the invoice keyboard: A, 1, back, 7, enter
+                                 Dim keys = CType(dlg, Form_EnKb).Panel_en_kb.Controls.OfType(Of Button)()
+                                 For Each k In {"A", "1", _LANGDATA("BACKSPACE"), "7", _LANGDATA("ENTER")}
+                                     keys.First(Function(b) b.Text = k).PerformClick()
+                                 Next
+                                 Return
+                             End If
                              Dim pos As Form_pos = dlg
                              Dim key = Sub(func As String, input As String)
                                            pos.TextBox_input.Text = input
@@ -80,6 +88,11 @@ Public Class RuleTests
                              seen.Add(totals() & " " & pos.ListView_buy.Items(1).SubItems(2).Text)
                              pos.ListView_buy.SelectedItems.Clear()
                              key("DEL", "")
+                             key("SET_OM_NSN", "12345678")
+                             key("SET_INVOICE", "")
+                             seen.Add(pos.TextBox_UNO.Text & " " & pos.TextBox_invoice_sn.Text)
+                             key("ADD_SPC_GOOD_Y", "30")
+                             seen.Add(String.Join("|", pos.ListView_buy.Items(2).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(x) x.Text)) & " " & pos.ListView_buy.Items(2).Tag)
                              key("SET_MEMBER", "M01")
                              seen.Add(pos.TextBox_ct_name.Text)
                              key("SET_MEMBER", "X99")
@@ -87,7 +100,7 @@ Public Class RuleTests
                              key("EXITPOS", "")
                          End Sub
                 F.main_win.ToolStripMenuItem_POS.PerformClick()
-                Assert.Equal({"150/10/0/140", "150/10/22/118", "50/10/22/18 -1", "May", _LANGDATA("DEFAULTCUST")}, seen)
+                Assert.Equal({"150/10/0/140", "150/10/22/118", "50/10/22/18 -1", "12345678 A7", "3|" & _LANGDATA("SPC_GOOD_Y") & "|1|30|30 -1", "May", _LANGDATA("DEFAULTCUST")}, seen)
                 Assert.Equal({_LANGDATA("SHOPCARISNULL"), _LANGDATA("CHOICEDELITEM"), _LANGDATA("NOTFOUND"), _LANGDATA("CLOSEPOSWIN") & vbNewLine & vbNewLine}, Messages)
             End Sub)
     End Sub
