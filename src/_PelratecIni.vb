@@ -26,8 +26,8 @@ Public Class _PelratecIni
             ElseIf InsertAt >= 0 Then
                 If String.Compare(KeyOf(lines(i)), key, True) = 0 Then
                     lines(i) = key & "=" & value
-                    InsertAt = -2
-                    Exit For
+                    IO.File.WriteAllLines(IniFile, lines)
+                    Return ""
                 End If
                 If Trim(lines(i)) <> "" Then InsertAt = i + 1
             End If
@@ -36,7 +36,7 @@ Public Class _PelratecIni
             lines.Add("[" & section & "]")
             InsertAt = lines.Count
         End If
-        If InsertAt >= 0 Then lines.Insert(InsertAt, key & "=" & value)
+        lines.Insert(InsertAt, key & "=" & value)
         IO.File.WriteAllLines(IniFile, lines)
         Return ""
     End Function
