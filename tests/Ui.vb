@@ -49,7 +49,7 @@ Public Module Ui
                          failure = ex
                      End Try
                      If Crashes.Count > 0 Then failure = Crashes(0)
-                     For Each form In OpenForms().Where(Function(x) x.Modal)
+                     For Each form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
                          form.Close()
                      Next
                      done.Set()
@@ -90,7 +90,7 @@ Public Module Ui
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         Answered.RemoveWhere(Function(x) Not x.Visible)
-        For Each form In OpenForms()
+        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not form.Visible OrElse Not form.Modal OrElse Answered.Contains(form) Then Continue For
             Answered.Add(form)
             Dim text = form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -115,15 +115,6 @@ Public Module Ui
             Exit For
         Next
     End Sub
-
-    ' Mono's Application.OpenForms loses forms once a modal one closes: its window table does not.
-    Private Function OpenForms() As List(Of Form)
-        Dim windows As Hashtable = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").
-            GetField("windows", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        SyncLock windows
-            Return windows.Keys.Cast(Of IntPtr).Select(Function(h) TryCast(Control.FromHandle(h), Form)).Where(Function(x) x IsNot Nothing).ToList()
-        End SyncLock
-    End Function
 
     ' Lets queued window messages (timers, X events) run for a while.
     Public Sub Pump(Optional ByVal ms As Integer = 300)
