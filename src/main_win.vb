@@ -156,6 +156,7 @@ Public Class main_win
     '---後端副程式
     Private Function OpenMyChildren(ByVal FromObj)
         FromObj.MdiParent = Me
+        FromObj.WindowState = FormWindowState.Maximized   'Mono: 子視窗在 Load 中才最大化時, Load 時仍是設計尺寸
         FromObj.Show()
         FromObj.Focus()
         CloseMyChildren(FromObj)    'close 其他子視窗

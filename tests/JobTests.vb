@@ -122,6 +122,7 @@ Public Class JobTests
                 Assert.Equal("Tea", One("SELECT c2_name FROM goods_cat_2 a JOIN goods_cat_main b ON a.ca_sn=b.ca_sn WHERE ca_name='Drinks'"))
 
                 F.main_win.商品管理ToolStripMenuItem.PerformClick()
+                Assert.InRange(F.Form_goods.GroupBox_goods.Top, 0, F.Form_goods.ClientSize.Height)
                 Answer = Sub(dlg)
                              Dim g As Form_goods_mdi = dlg
                              g.ComboBox_gcm.SelectedIndex = g.ComboBox_gcm.FindStringExact("Drinks")
@@ -209,6 +210,7 @@ Public Class ReportTests
                 Login("demo", "demo")
                 F.main_win.ToolStripMenuItem_SELLREPORT.PerformClick()
                 Dim rep = F.Form_SELLREPORT
+                Assert.InRange(rep.GroupBox_goods.Top, 0, rep.ClientSize.Height)
                 Range(#1/3/2020#, #1/3/2020#)
                 Assert.Equal(0, rep.DataGridView_list.Rows.Count)
                 Assert.Equal("", rep.Label_om_Smoney.Text)
