@@ -58,7 +58,10 @@ End Sub
         If intRet <> 1 Then xlApp.Quit()    '如果xlApp對象是創建的，就關閉它
         xlApp.DisplayAlerts = True
 
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        Try
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        Catch ex As ArgumentException   'Mono 沒有 COM: Excel 替身不是 COM 物件, 檔案已寫好
+        End Try
         xlApp = Nothing
         Return ""
     End Function

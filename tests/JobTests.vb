@@ -230,17 +230,19 @@ Public Class ReportTests
                 Assert.Equal({"Cola|4|25|100", _LANGDATA("SPC_GOOD_Y") & "|1|0|0"}, detail)
 
                 Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "belrefen-export.xls")
-                IO.File.Delete(file)
                 Answer = Sub(dlg)
                              dlg.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = file
                              dlg.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
                          End Sub
-                rep.Button_export.PerformClick()
-                Assert.Equal({"Time	Bill No.	Subtotal	Discount %	Discount	Amount due	Shift No.	Customer", "P202001010001	100	10	5	85	1	"},
-                             IO.File.ReadAllLines(file).Take(2).Select(Function(l) If(l.StartsWith("Time"), l, l.Substring(l.IndexOf("P2")))))
-                ' Mono has no COM: ToExcel's ReleaseComObject refuses the stand-in once the file is written.
-                Assert.Equal("Value must be a Com object.", Crashes.Single().Message.Split(vbLf)(0))
-                Crashes.Clear()
+                ' the program goes on after an export: another range, another export
+                For Each day In {#1/1/2020#, #1/2/2020#}
+                    Range(day, day)
+                    IO.File.Delete(file)
+                    rep.Button_export.PerformClick()
+                    Assert.Empty(Crashes)
+                    Assert.Equal({"Time	Bill No.	Subtotal	Discount %	Discount	Amount due	Shift No.	Customer", If(day.Day = 1, "P202001010001	100	10	5	85	1	", "P202001020001	30	0	0	30	2	")},
+                                 IO.File.ReadAllLines(file).Take(2).Select(Function(l) If(l.StartsWith("Time"), l, l.Substring(l.IndexOf("P2")))))
+                Next
 
                 ' print preview: Mono draws it only with an installed printer (scripts/printer.sh)
                 Dim previewed = False
