@@ -213,12 +213,14 @@ Public Class _PelratecUtil
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
+            MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         ElseIf TypeOf obj Is Windows.Forms.GroupBox Then
             Dim printctl As New GroupBox()
             printctl = obj
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
+            MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         Else
             Dim strFormat As StringFormat
             strFormat = New StringFormat(StringFormatFlags.LineLimit)
@@ -228,5 +230,17 @@ Public Class _PelratecUtil
 
         Return ""
     End Function
+
+    'Mono's DrawToBitmap paints a control without its child controls: each child goes into its own bitmap at its place
+    Private Sub MyDrawChildren(ByVal obj As Control, ByVal g As Graphics, ByVal x As Integer, ByVal y As Integer)
+        For Each child As Control In obj.Controls
+            If child.Visible Then
+                Dim bmp As New Bitmap(child.Width, child.Height)
+                child.DrawToBitmap(bmp, New Rectangle(0, 0, child.Width, child.Height))
+                g.DrawImage(bmp, x + child.Left, y + child.Top)
+                MyDrawChildren(child, g, x + child.Left, y + child.Top)
+            End If
+        Next
+    End Sub
 
 End Class

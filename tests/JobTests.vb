@@ -244,15 +244,25 @@ Public Class ReportTests
                                  IO.File.ReadAllLines(file).Take(2).Select(Function(l) If(l.StartsWith("Time"), l, l.Substring(l.IndexOf("P2")))))
                 Next
 
-                ' print preview: Mono draws it only with an installed printer (scripts/printer.sh)
-                Dim previewed = False
+                ' print preview: Mono draws it only with an installed printer (scripts/printer.sh); the page holds more than background
+                Dim ink = 0
                 Answer = Sub(dlg)
-                             If TypeOf dlg Is PrintPreviewDialog Then previewed = True
+                             If TypeOf dlg Is PrintPreviewDialog Then
+                                 Dim doc = CType(dlg, PrintPreviewDialog).Document
+                                 doc.PrintController = New Printing.PreviewPrintController
+                                 doc.Print()
+                                 Dim page As New Bitmap(CType(doc.PrintController, Printing.PreviewPrintController).GetPreviewPageInfo()(0).Image)
+                                 For x = 0 To page.Width - 1 Step 2
+                                     For y = 0 To page.Height - 1 Step 2
+                                         If page.GetPixel(x, y).GetBrightness() < 0.3 Then ink += 1
+                                     Next
+                                 Next
+                             End If
                              If TypeOf dlg Is Form_SELLREPORT_PRINT Then CType(dlg, Form_SELLREPORT_PRINT).Button_preview.PerformClick()
                              dlg.Close()
                          End Sub
                 rep.Button_print.PerformClick()
-                Assert.True(previewed)
+                Assert.True(ink > 100, "ink " & ink)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
