@@ -56,6 +56,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub List_keeps_its_hidden_columns_and_headers_after_a_refresh()
+        Run(Sub()
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_member.PerformClick()
+                F.Form_member.Button_np.PerformClick()
+                Assert.False(F.Form_member.DataGridView_member.Columns("ur_pwd").Visible)
+                Assert.Equal(_LANGDATA("ACCOUNTID"), F.Form_member.DataGridView_member.Columns("ur_id").HeaderText)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Pos_totals_discounts_returns_invoice_special_goods_and_customer_lookup()
         Run(Sub()
                 Sql("INSERT INTO cust (ct_no, ct_name) VALUES ('M01', 'May')")
