@@ -86,6 +86,7 @@ Public Class main_win
         Me.ToolStripMenuItem_about.Text = _LANGDATA("ABOUTPROG")
         upd_menu(0)
         Form_login.MdiParent = Me   '先設定母視窗: Mono 在 Load 中才設定時會重建視窗
+        Form_login.WindowState = FormWindowState.Maximized   'Mono: 同 OpenMyChildren, Show 前最大化
         Form_login.Show()                        '登入視窗
         Form_login.Focus()
         SetGcmSel("", "", "init")

@@ -14,6 +14,8 @@ Public Class JobTests
                                   F.main_win.ToolStripMenuItem_goods, F.main_win.ToolStripMenuItem_POS, F.main_win.ToolStripMenuItem_ALLREPORT}
                     Assert.True(item.Enabled, item.Name)
                 Next
+                F.main_win.ToolStripMenuItem_logout.PerformClick()
+                Assert.Equal(F.Form_login.GroupBox_login.Bounds, LoginAtStart)
             End Sub)
     End Sub
 

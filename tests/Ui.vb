@@ -12,6 +12,8 @@ Public Module Ui
     Public Crashes As New List(Of Exception)
     ' Gets each modal window that opens (message boxes are recorded and answered Yes or OK by default).
     Public Answer As Action(Of Form)
+    ' Where the login screen put its group box when the program started.
+    Public LoginAtStart As Rectangle
 
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Answered As New HashSet(Of Form)
@@ -70,6 +72,8 @@ Public Module Ui
         AddHandler timer.Tick, AddressOf AnswerDialogs
         timer.Start()
         F.main_win.Show()
+        Pump()
+        LoginAtStart = F.Form_login.GroupBox_login.Bounds
     End Sub
 
     ' Runs SQL straight on the test database (data that the screens under test then read).
