@@ -42,7 +42,7 @@ Public Class Form_SELLREPORT
         DataGridView_list.Height = (DataGridView_list.RowTemplate.Height * (list_PageRec + 1.5)) - 10 ' +1.5 是HEADER 15是跟上面GroupBox_goods  'padding = 10
         ' With the 29-pixel count panel this gives 506 + 29 + 5 + 60 = 600 pixels for the group
         ' box.
-        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + 60   ' 10 = padding   '5,是DataGridView_list跟 Panel_count的間隔
+        GroupBox_goods.Height = DataGridView_list.Height + Panel_count.Height + 5 + DataGridView_list.Top + 5   ' 10 = padding   '5,是DataGridView_list跟 Panel_count的間隔
         GroupBox_goods.Anchor = AnchorStyles.Left Or AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Right
         GroupBox_goods.Location = New Point((Me.Size.Width - GroupBox_goods.Width) / 2, (Me.Size.Height - GroupBox_goods.Height) / 2)
         DataGridView_list.Width = GroupBox_goods.Width - 10
@@ -133,6 +133,7 @@ Public Class Form_SELLREPORT
         bg_color = Color.FromArgb(255, 255, 221) '#FFFFDD' 
 
         ' Pins the totals panel 5 pixels above the group box bottom: 600 - 29 - 5 = 566.
+        Panel_count.Anchor = AnchorStyles.Left Or AnchorStyles.Bottom   'Mono: 只錨定 Left 時, 設定位置後會上移半個標題高
         Panel_count.Location = New Point(Panel_count.Location.X, GroupBox_goods.Height - Panel_count.Height - 5)
         Panel_count.BackColor = bg_color
         Panel_count.Width = DataGridView_list.Width

@@ -38,6 +38,7 @@ Public Class Form_SELLREPORT_PRINT
 
         DataGridView_list.Width = Panel_center.Width - 6
         DataGridView_list.Height = Panel_center.Height - Panel_count.Height - 4
+        list_PageRec = (DataGridView_list.Height - DataGridView_list.ColumnHeadersHeight - 2) \ DataGridView_list.RowTemplate.Height   '每頁筆數: 表格可完整顯示的列數
 
         Panel_count.Width = DataGridView_list.Width
         Panel_count.Location = New System.Drawing.Point(Panel_count.Location.X, DataGridView_list.Height + 3)

@@ -246,6 +246,13 @@ Public Class ReportTests
                                  IO.File.ReadAllLines(file).Take(2).Select(Function(l) If(l.StartsWith("Time"), l, l.Substring(l.IndexOf("P2")))))
                 Next
 
+                ' more than a page of sales: every row of a page shows whole, on screen above the totals and in print
+                Sql(String.Join(";", Enumerable.Range(1001, 45).Select(Function(i) String.Format("INSERT INTO goods_out_main (om_no, om_bill_sn, om_date, ct_sn) VALUES ({0}, 'B{0}', '2020-01-04 10:00:00', -1)", i))))
+                Range(#1/4/2020#, #1/4/2020#)
+                Assert.Equal(rep.list_PageRec, rep.DataGridView_list.DisplayedRowCount(False))
+                Assert.InRange(rep.DataGridView_list.Bottom, 0, rep.Panel_count.Top)
+                Dim shown = 0, bound = 0
+
                 ' print preview: Mono draws it only with an installed printer (scripts/printer.sh); the page holds more than background
                 Dim ink = 0
                 Answer = Sub(dlg)
@@ -260,11 +267,17 @@ Public Class ReportTests
                                      Next
                                  Next
                              End If
-                             If TypeOf dlg Is Form_SELLREPORT_PRINT Then CType(dlg, Form_SELLREPORT_PRINT).Button_preview.PerformClick()
+                             If TypeOf dlg Is Form_SELLREPORT_PRINT Then
+                                 Dim grid = CType(dlg, Form_SELLREPORT_PRINT).DataGridView_list
+                                 shown = grid.DisplayedRowCount(False)
+                                 bound = grid.Rows.Count
+                                 CType(dlg, Form_SELLREPORT_PRINT).Button_preview.PerformClick()
+                             End If
                              dlg.Close()
                          End Sub
                 rep.Button_print.PerformClick()
                 Assert.True(ink > 100, "ink " & ink)
+                Assert.Equal(bound, shown)
                 Assert.Empty(Messages)
             End Sub)
     End Sub
