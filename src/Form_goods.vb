@@ -73,7 +73,7 @@ Public Class Form_goods
     Private Sub ComboBox_gcs_TextChanged1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_gcs.TextChanged
         Dim TmpObj As MyChkbItem
         If ComboBox_gcs.Text <> "" Then
-            TmpObj = TryCast(ComboBox_gcs.Items(Me.ComboBox_gcs.SelectedIndex), MyChkbItem) '重新取得更新過資料的資料
+            If Me.ComboBox_gcs.SelectedIndex >= 0 Then TmpObj = TryCast(ComboBox_gcs.Items(Me.ComboBox_gcs.SelectedIndex), MyChkbItem) '重新取得更新過資料的資料
             If Not TmpObj Is Nothing Then
                 Me.C2Sn = TmpObj.value
             Else
@@ -99,13 +99,13 @@ Public Class Form_goods
     Function ChgGsm(ByVal obj)
         Dim TmpObj As MyChkbItem
         If (obj.Text <> "") Then
-            TmpObj = TryCast(obj.Items.Item(Me.ComboBox_gcm.SelectedIndex()), MyChkbItem) '重新取得更新過資料的資料
+            If Me.ComboBox_gcm.SelectedIndex >= 0 Then TmpObj = TryCast(obj.Items.Item(Me.ComboBox_gcm.SelectedIndex()), MyChkbItem) '重新取得更新過資料的資料
             If Not TmpObj Is Nothing Then
                 Me.CaSn = TmpObj.value
             Else
                 Call MsgBox(_LANGDATA.Item("PLEASEINPUT") & Me.lang_cm)
-                ' Stops here without refreshing the list when the selected item is not a
-                ' MyChkbItem.
+                ' Stops here without refreshing the list when typed text selects no item or the
+                ' selected item is not a MyChkbItem.
                 Return ""
             End If
         Else

@@ -141,6 +141,12 @@ Public Class JobTests
                 Assert.Equal(_LANGDATA("ID") & _LANGDATA("HASEXISTED"), Messages(1))
                 Assert.Equal("35", One("SELECT gs_price0 FROM goods a JOIN goods_cat_2 b ON a.c2_sn=b.c2_sn WHERE gs_id='A001' AND c2_name='Tea'"))
                 Assert.Contains(F.Form_goods.DataGridView_goods.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("gs_id").Value = "A001")
+
+                ' typed text that names no category: the main box asks for one, the sub box shows all goods
+                F.Form_goods.ComboBox_gcm.Text = "none"
+                F.Form_goods.ComboBox_gcs.Text = "none"
+                Assert.Equal(_LANGDATA("PLEASEINPUT") & _LANGDATA("CAT_MAIN"), Messages(2))
+                Assert.Equal(0, F.Form_goods.C2Sn)
             End Sub)
     End Sub
 
