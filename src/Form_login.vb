@@ -44,14 +44,16 @@ Public Class Form_login
         Member_info = ""
         MEMBER_NAME = ""
         MEMBER_SN = ""
-        where_cmd = " WHERE ur_id=trim('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TextBox_lid.Text) & "') and ur_pwd =trim('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TextBox_lpwd.Text) & "') "
+        where_cmd = " WHERE ur_id=trim('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TextBox_lid.Text) & "') "
         sql_cmd = "SELECT * FROM " & db_link & where_cmd
         result = objMysql.query_mysql(sql_cmd, "all", MsgBoxResult.No)
 
-        If result.count < 1 Then
+        If result.count < 1 OrElse Not PelratecUtil.ChkPwd(TextBox_lpwd.Text, result(0)("ur_pwd")) Then
             MsgBox(_LANGDATA("FORM_LOGIN_MSG_1"))
             Exit Sub
         Else
+            ' a password still stored as typed is stored hashed from now on
+            If result(0)("ur_pwd") = Trim(TextBox_lpwd.Text) Then objMysql.query_mysql("UPDATE pos_user SET ur_pwd=@pwd WHERE ur_sn=@sn", "", MsgBoxResult.No, New Dictionary(Of String, Object) From {{"@pwd", PelratecUtil.HashPwd(TextBox_lpwd.Text)}, {"@sn", result(0)("ur_sn")}})
             Member_info = Trim(result(0)("ur_power"))
             MEMBER_NAME = Trim(result(0)("ur_name"))
             MEMBER_SN = Trim(result(0)("ur_sn"))

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 
 Public Class Form_member_mdi
 
-    Public ur_sn
+    Public ur_sn, ur_pwd
     Public now_tab = Form_member.now_tab
 
     Private Sub Form_member_mdi_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -45,7 +45,8 @@ Public Class Form_member_mdi
             End If
             TextBox_ur_name.Text = datarow("ur_name")
 
-            TextBox_ur_pwd.Text = datarow("ur_pwd")
+            ur_pwd = datarow("ur_pwd")
+            TextBox_ur_pwd.Text = ur_pwd
 
             If datarow("ur_quit") = 1 Then
                 CheckBox_quit.Checked = True
@@ -83,7 +84,10 @@ Public Class Form_member_mdi
             Dim strset As String = ""
             strset += "ur_id=trim('" & MySqlHelper.EscapeString(TextBox_ur_id.Text) & "') ,"
             strset += "ur_name=trim('" & MySqlHelper.EscapeString(TextBox_ur_name.Text) & "'), "
-            strset += "ur_pwd=trim('" & MySqlHelper.EscapeString(TextBox_ur_pwd.Text) & "') "
+            ' a password typed here is stored hashed; the one read from the row is kept as it is
+            Dim pwd_str = TextBox_ur_pwd.Text
+            If pwd_str <> ur_pwd Then pwd_str = PelratecUtil.HashPwd(pwd_str)
+            strset += "ur_pwd=trim('" & MySqlHelper.EscapeString(pwd_str) & "') "
             Dim cnt_pow = 1
             Dim str_pow = ""
             For Each mkey In Pow_tmp

@@ -204,6 +204,29 @@ Public Class _PelratecUtil
         Return strRet
     End Function
 
+    'pos_user.ur_pwd: "salt:hash" in Base64, PBKDF2 (SHA-256) of the trimmed password; 49 characters
+    Public Function HashPwd(ByVal pwd As String, Optional ByVal salt() As Byte = Nothing) As String
+        If salt Is Nothing Then
+            salt = New Byte(15) {}
+            Using rng As New Security.Cryptography.RNGCryptoServiceProvider()
+                rng.GetBytes(salt)
+            End Using
+        End If
+        Using kdf As New Security.Cryptography.Rfc2898DeriveBytes(Trim(pwd), salt, 10000, Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(kdf.GetBytes(16))
+        End Using
+    End Function
+
+    'True when pwd gives the stored ur_pwd; a password stored before hashing is compared as typed
+    Public Function ChkPwd(ByVal pwd, ByVal stored) As Boolean
+        Dim parts = Split(stored & "", ":")
+        Try
+            If parts.Length = 2 Then Return HashPwd(pwd, Convert.FromBase64String(parts(0))) = stored
+        Catch ex As Exception   'no salt in front: not a hash
+        End Try
+        Return Trim(pwd) = stored
+    End Function
+
     'Draw a control onto the print page
     Public Function MyDraw(ByVal obj As Object, ByVal e As Printing.PrintPageEventArgs)
         Dim RectF = New RectangleF(obj.Location.X, obj.Location.Y, obj.Width, obj.Height)

@@ -98,9 +98,9 @@ CREATE TABLE goods_out_detail (
   KEY (om_no)
 ) DEFAULT CHARSET=utf8;
 
--- the account demo (password demo) holds every power
+-- the account demo (password demo, stored hashed as _PelratecUtil.HashPwd makes it) holds every power
 INSERT INTO pos_user (ur_id, ur_name, ur_pwd, ur_power, ur_quit)
-  VALUES ('demo', 'demo', 'demo', 'sys,memb,cust,goods,pos,allreport', 0);
+  VALUES ('demo', 'demo', 'xuoBvVCyArKrkAOPd8V53w==:Xib11BMlk7R+qGHdEGpW1A==', 'sys,memb,cust,goods,pos,allreport', 0);
 
 -- the POS keypad: ki_rank is the key's cell number - 1 (cells 5-7 of each row are the digits)
 INSERT INTO pos_key_info (ki_class, ki_rank, ki_str) VALUES

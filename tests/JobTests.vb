@@ -16,6 +16,13 @@ Public Class JobTests
                 Next
                 F.main_win.ToolStripMenuItem_logout.PerformClick()
                 Assert.Equal(F.Form_login.GroupBox_login.Bounds, LoginAtStart)
+
+                ' a password stored before hashing still logs in, and is stored hashed from then on
+                Sql("INSERT INTO pos_user (ur_id, ur_pwd, ur_power) VALUES ('old', 'pw1', 'pos')")
+                Login("old", "pw1")
+                Assert.NotEqual("pw1", One("SELECT ur_pwd FROM pos_user WHERE ur_id='old'"))
+                Login("old", "pw1")
+                Assert.True(F.main_win.ToolStripMenuItem_POS.Enabled)
             End Sub)
     End Sub
 
@@ -73,6 +80,17 @@ Public Class JobTests
                 Login("amy", "pw")
                 Assert.True(F.main_win.ToolStripMenuItem_POS.Enabled)
                 Assert.False(F.main_win.ToolStripMenuItem_sys.Enabled)
+                Assert.NotEqual("pw", One("SELECT ur_pwd FROM pos_user WHERE ur_id='amy'"))
+
+                ' saved again with the password it shows: the one stored still logs in
+                Login("demo", "demo")
+                F.main_win.ToolStripMenuItem_member.PerformClick()
+                Dim grid = F.Form_member.DataGridView_member
+                grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ur_id").Value = "amy").Cells("ur_name")
+                Answer = Sub(dlg) CType(dlg, Form_member_mdi).Button1_save.PerformClick()
+                F.Form_member.Button_mdi.PerformClick()
+                Login("amy", "pw")
+                Assert.True(F.main_win.ToolStripMenuItem_POS.Enabled)
             End Sub)
     End Sub
 
