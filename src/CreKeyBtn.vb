@@ -49,18 +49,18 @@ Public Class CreKeyBtn
         mainmode_local.Add("CHK", 35)
         mainmode_local.Add("DATA", New Dictionary(Of String, Object))
         Mode_info.Add("MAIN", mainmode_local)
-        ' MAIN, SUB1 and SUB2 refer to one dictionary, so rows of every ki_class fill one shared
-        ' DATA, and the fixed keys set below for MAIN appear in every mode.
-        Mode_info.Add("SUB1", mainmode_local)
-        Mode_info.Add("SUB2", mainmode_local)
+        ' SUB1 and SUB2 have their own layout: rows of each ki_class fill its own DATA, and the
+        ' fixed keys set below are MAIN's.
+        Mode_info.Add("SUB1", New Dictionary(Of String, Object) From {{"CHK", 35}, {"DATA", New Dictionary(Of String, Object)}})
+        Mode_info.Add("SUB2", New Dictionary(Of String, Object) From {{"CHK", 35}, {"DATA", New Dictionary(Of String, Object)}})
         Dim SqlStr = "SELECT * FROM pos_key_info ORDER BY ki_class,ki_rank"
         Dim DT = objMysql.query_mysql(SqlStr, "all", MsgBoxResult.No)
         For Each dr In DT
             If dr.value("ki_str") <> "" Then
                 mainmode_local = New Dictionary(Of String, Object)
                 Dim KeyVal = dr.value("ki_str")
-                ' A ki_str not in Basic_Key_Set, an unknown ki_class or a ki_rank already in DATA
-                ' throws. The row is then skipped after a message box showing the value.
+                ' A ki_str not in Basic_Key_Set, an unknown ki_class or a ki_rank already in its
+                ' class's DATA throws. The row is then skipped after a message box showing the value.
                 Try
                     mainmode_local.Add("FUNC", KeyVal)
                     KeyVal = Basic_Key_Set(mainmode_local("FUNC"))

@@ -69,7 +69,8 @@ Public Class RuleTests
     <Fact>
     Public Sub Pos_totals_discounts_returns_invoice_special_goods_and_customer_lookup()
         Run(Sub()
-                Sql("INSERT INTO cust (ct_no, ct_name) VALUES ('M01', 'May')")
+                ' keys of another keypad mode, on a rank MAIN uses and on one it leaves free
+                Sql("INSERT INTO cust (ct_no, ct_name) VALUES ('M01', 'May'); INSERT INTO pos_key_info VALUES ('SUB1', 1, 'DAYCHECKOUT'), ('SUB1', 30, 'CHECK_PRICE')")
                 Login("demo", "demo")
                 Dim seen As New List(Of String)
                 Answer = Sub(dlg)
@@ -87,6 +88,7 @@ Public Class RuleTests
                                            pos.Panel_main_kb.Controls.OfType(Of Button).First(Function(b) b.Tag = func).PerformClick()
                                        End Sub
                              Dim totals = Function() String.Join("/", pos.Label_Smoney_val.Text, pos.Label_Sdiscount_val.Text, pos.Label_Odiscount_val.Text, pos.Label_paymoney_val.Text)
+                             seen.Add(pos.Panel_main_kb.Controls("KeyBtn2").Tag & pos.Panel_main_kb.Controls("KeyBtn31").Text)
                              key("MONEYCHECKOUT", "")
                              pos.setShoping("add", New Dictionary(Of String, String) From {{"SN", "1"}, {"NAME", "A"}, {"PRICE", "100"}})
                              pos.setShoping("add", New Dictionary(Of String, String) From {{"SN", "2"}, {"NAME", "B"}, {"PRICE", "50"}})
@@ -111,7 +113,7 @@ Public Class RuleTests
                              key("EXITPOS", "")
                          End Sub
                 F.main_win.ToolStripMenuItem_POS.PerformClick()
-                Assert.Equal({"150/10/0/140", "150/10/22/118", "50/10/22/18 -1", "12345678 A7", "3|" & _LANGDATA("SPC_GOOD_Y") & "|1|30|30 -1", "May", _LANGDATA("DEFAULTCUST")}, seen)
+                Assert.Equal({"SET_MEMBER", "150/10/0/140", "150/10/22/118", "50/10/22/18 -1", "12345678 A7", "3|" & _LANGDATA("SPC_GOOD_Y") & "|1|30|30 -1", "May", _LANGDATA("DEFAULTCUST")}, seen)
                 Assert.Equal({_LANGDATA("SHOPCARISNULL"), _LANGDATA("CHOICEDELITEM"), _LANGDATA("NOTFOUND"), _LANGDATA("CLOSEPOSWIN") & vbNewLine & vbNewLine}, Messages)
             End Sub)
     End Sub
