@@ -53,7 +53,7 @@ End Sub
         xlR = xlS.Range(xlApp.Cells(1, 1), xlApp.Cells(yIndex, xIndex))
         xlR.Value = xlApp.Transpose(DataArray)
         xlBookName = infoObj.FileName
-        xlW.SaveAs(xlBookName, 18)
+        xlW.SaveAs(xlBookName, 56)   '56 = xlExcel8, the Excel 97-2003 workbook (.xls) that the dialog offers
         xlW.Close()
         If intRet <> 1 Then xlApp.Quit()    '如果xlApp對象是創建的，就關閉它
         xlApp.DisplayAlerts = True
