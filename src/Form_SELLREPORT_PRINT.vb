@@ -214,6 +214,7 @@ Public Class Form_SELLREPORT_PRINT
         Catch ex As Exception
             MessageBox.Show("有錯誤發生!無法預覽!")
         End Try
+        PPDiag.Dispose()
     End Sub
 
     Private Sub Button_print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_print.Click

@@ -70,6 +70,7 @@ Public Class Form_cust
         mdi_mode = "add"
         Dim f As New Form_cust_mdi
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

@@ -183,6 +183,7 @@ Public Class Form_goods
         Me.mdi_mode = "add"
         Dim winObj As New Form_goods_mdi
         winObj.ShowDialog()
+        winObj.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

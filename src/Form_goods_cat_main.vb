@@ -169,6 +169,7 @@ Public Class Form_goods_cat_main
         Dim add_mdi As New Form_gcm_mdi
 
         add_mdi.ShowDialog()
+        add_mdi.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click
@@ -211,6 +212,7 @@ Public Class Form_goods_cat_main
         Dim add_mdi2 As New Form_gcs_mdi
 
         add_mdi2.ShowDialog()
+        add_mdi2.Dispose()
     End Sub
 
     Private Sub Button_mdi2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi2.Click

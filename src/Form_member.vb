@@ -77,6 +77,7 @@ Public Class Form_member
         Next
         Dim f As New Form_member_mdi
         f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub Button_mdi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_mdi.Click

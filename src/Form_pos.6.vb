@@ -173,6 +173,7 @@ Partial Public Class Form_pos
                         '存入資料庫
                         setShoping("moneycheckout_save", "")
                     End If
+                    f.Dispose()
                 End If
 
             Case "moneycheckout_save" '存入資料庫-------------------------------------

@@ -240,6 +240,7 @@ Public Class _PelratecUtil
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
+            bmp.Dispose()
             MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         ElseIf TypeOf obj Is Windows.Forms.GroupBox Then
             Dim printctl As New GroupBox()
@@ -247,12 +248,15 @@ Public Class _PelratecUtil
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
+            bmp.Dispose()
             MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         Else
             Dim strFormat As StringFormat
             strFormat = New StringFormat(StringFormatFlags.LineLimit)
 
-            e.Graphics.DrawString(obj.Text, obj.Font, New SolidBrush(obj.ForeColor), Boun)
+            Dim brush As New SolidBrush(obj.ForeColor)
+            e.Graphics.DrawString(obj.Text, obj.Font, brush, Boun)
+            brush.Dispose()
         End If
 
         Return ""
@@ -265,6 +269,7 @@ Public Class _PelratecUtil
                 Dim bmp As New Bitmap(child.Width, child.Height)
                 child.DrawToBitmap(bmp, New Rectangle(0, 0, child.Width, child.Height))
                 g.DrawImage(bmp, x + child.Left, y + child.Top)
+                bmp.Dispose()
                 MyDrawChildren(child, g, x + child.Left, y + child.Top)
             End If
         Next

@@ -138,6 +138,7 @@ Public Class main_win
         CloseMyChildren(Nothing)   'close 所有子視窗
         Dim FormTmp As New Form_pos
         FormTmp.ShowDialog()
+        FormTmp.Dispose()
 
     End Sub
 
