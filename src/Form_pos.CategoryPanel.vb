@@ -3,7 +3,7 @@ Partial Public Class Form_pos
 
     '**********************  發票機(清單) Start  **********************
     Public Function SetupPanel_GC(VarObj As Object) As Object
-        Dim cellbutton As New Button
+        Dim cellbutton As Button
         Dim TLPobj = VarObj("TLPobj")
         Dim tblsize As Object = VarObj("tableSize")
         Dim tblrow As Object = VarObj("rows")
@@ -16,8 +16,8 @@ Partial Public Class Form_pos
         Static CallCount As Object = 0
         Static Maxpage As Object
         Static totalcount As Object
-        Dim tqtobj, Sql As Object
-        Dim FunColor, IniPage As Object
+        Dim GCData, Sql As Object
+        Dim ColorKey, ColorMode As Object
         Dim btncolor As Object = Nothing
         Dim hegihtsize As Object = CSng(Math.Floor(tblsize.Height / tblrow))
         Dim widthsize As Object = CSng(Math.Floor(tblsize.Width / tblcolumn))
@@ -72,27 +72,27 @@ Partial Public Class Form_pos
 
         '*****取資料庫資料*****
         Sql = "SELECT * FROM " & SELTabname & SELTabwhere & " ORDER BY ca_idx " & " LIMIT " & StartNum & "," & PageRows
-        tqtobj = objMysql.query_mysql(Sql, "all", MsgBoxResult.No)
-        FunColor = Val(fillmode)
+        GCData = objMysql.query_mysql(Sql, "all", MsgBoxResult.No)
+        ColorKey = Val(fillmode)
         ' -2 colours each cell by its 0-based index, values above -1 use the single colour stored
         ' under that key, and anything else keeps the default colour.
-        Select Case FunColor
+        Select Case ColorKey
             Case -2
-                IniPage = 1 '全白
+                ColorMode = 1 '全白
             Case Is > -1
                 btncolor = MyColorData(fillmode)
-                IniPage = 2
+                ColorMode = 2
             Case Else
-                IniPage = 0 '依設定資料
+                ColorMode = 0 '依設定資料
         End Select
         Dim xi As Object = 0
         For yi As Integer = 0 To tblrow - 1
             For xj As Integer = 0 To tblcolumn - 1
                 Dim btntext As Object = ""
                 Dim btnid As Object = 0
-                If xi < tqtobj.Count Then
-                    btntext = tqtobj(xi)("ca_name")
-                    btnid = tqtobj(xi)("ca_sn")
+                If xi < GCData.Count Then
+                    btntext = GCData(xi)("ca_name")
+                    btnid = GCData(xi)("ca_sn")
                 End If
                 xi += 1
 
@@ -110,7 +110,7 @@ Partial Public Class Form_pos
                 cellbutton.Height = hegihtsize
                 cellbutton.Margin = New Padding(1, 1, 1, 1)
 
-                Select Case IniPage
+                Select Case ColorMode
                     Case 2
                         cellbutton.BackColor = btncolor
                     Case 1

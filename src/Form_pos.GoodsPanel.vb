@@ -3,15 +3,15 @@ Partial Public Class Form_pos
 
     Public Function SetupPanel_GS(ByVal VarObj As Object) As Object
 
-        Static Rch, ListCount As Object
+        Static totalcount, Maxpage As Object
         ' Counts calls for the life of the form. The first call (0) sizes the table, and later
         ' calls replace the cells built earlier, so rows and cols must stay the same between
         ' calls.
-        Static Page As Object = 0
+        Static CallCount As Object = 0
 
-        Dim TLPobj, TableSize, GoodsKBBtn, BackColor, GoodsSQL, GSData, GSn, ItemSn, GSName, PriceStr, TpanelName, rows, cols, FillMode, ShowCount, ColorKey, ColorMode, RowHight, ColWidth, LineHight, LabelPos, StartRow, BtnNum, TagStr, btnFont, btnGrid, btn_up, btn_np, btn_end As Object
+        Dim TLPobj, TableSize, SELTabname, BackColor, GoodsSQL, GSData, CaSn, ItemSn, GSName, PriceStr, TpanelName, rows, cols, FillMode, PageRows, ColorKey, ColorMode, RowHight, ColWidth, LineHight, Page, BtnNum, SELTabwhere, btnFont, btn_up, btn_np, btn_end As Object
         Dim LBLO As System.Windows.Forms.Label
-        Dim I, J, StartPos As Integer
+        Dim I, J, StartNum As Integer
         Dim StratupW, StratupH As Single
         Dim tpanel As System.Windows.Forms.Panel
         Dim btnPadding As System.Windows.Forms.Padding
@@ -22,8 +22,8 @@ Partial Public Class Form_pos
         rows = VarObj("rows")
         cols = VarObj("cols")
         FillMode = VarObj("FillMode")
-        StartRow = Val(VarObj("Page"))
-        GSn = Val(VarObj("SN"))
+        Page = Val(VarObj("Page"))
+        CaSn = Val(VarObj("SN"))
 
 
         BackColor = Nothing
@@ -31,9 +31,9 @@ Partial Public Class Form_pos
 
         RowHight = CSng(Math.Floor(TableSize.Height / rows))
         ColWidth = CSng(Math.Floor(TableSize.Width / cols))
-        ShowCount = 32
-        GoodsKBBtn = "goods"
-        TagStr = ""
+        PageRows = 32
+        SELTabname = "goods"
+        SELTabwhere = ""
         StratupW = 2.0
         StratupH = 2.0
 
@@ -42,14 +42,13 @@ Partial Public Class Form_pos
         btn_np = Me.Button_gs_np
         btn_end = Me.Button_gs_end
         btnPadding = New System.Windows.Forms.Padding(1, 1, 1, 1)
-        btnGrid = btnPadding
-        If GSn > 0 Then
-            TagStr = " WHERE ca_sn=" & GSn
+        If CaSn > 0 Then
+            SELTabwhere = " WHERE ca_sn=" & CaSn
         End If
-        If Page = 0 Then
+        If CallCount = 0 Then
             TLPobj.RowCount = rows
             TLPobj.ColumnCount = cols
-            TLPobj.CellBorderStyle = 0
+            TLPobj.CellBorderStyle = TableLayoutPanelCellBorderStyle.None
             TLPobj.RowStyles.Clear()
             TLPobj.ColumnStyles.Clear()
             For I = 0 To rows - 1
@@ -66,24 +65,24 @@ Partial Public Class Form_pos
 
 
 
-        GoodsSQL = "SELECT count(*) FROM " & GoodsKBBtn & TagStr
-        Rch = objMysql.query_mysql(GoodsSQL, "one", MsgBoxResult.No)
+        GoodsSQL = "SELECT count(*) FROM " & SELTabname & SELTabwhere
+        totalcount = objMysql.query_mysql(GoodsSQL, "one", MsgBoxResult.No)
         ' Pages hold 32 goods, rounded up, so 70 goods give 3 pages. An empty result still counts
         ' as one page.
-        ListCount = CSng(Math.Ceiling(Rch / ShowCount))
-        If ListCount = 0 Then ListCount = 1
+        Maxpage = CSng(Math.Ceiling(totalcount / PageRows))
+        If Maxpage = 0 Then Maxpage = 1
 
-        btn_end.tag = ListCount
+        btn_end.tag = Maxpage
 
         ' Page numbers are 1-based, and anything out of range falls back to page 1. Page 3 starts
         ' at offset (3-1)*32 = 64.
-        If StartRow > 1 And StartRow <= ListCount Then
-            StartPos = (StartRow - 1) * ShowCount
+        If Page > 1 And Page <= Maxpage Then
+            StartNum = (Page - 1) * PageRows
         Else
-            StartRow = 1
-            StartPos = 0
+            Page = 1
+            StartNum = 0
         End If
-        GoodsSQL = "SELECT * FROM " & GoodsKBBtn & TagStr & " ORDER BY gs_id " & " LIMIT " & StartPos & "," & ShowCount
+        GoodsSQL = "SELECT * FROM " & SELTabname & SELTabwhere & " ORDER BY gs_id " & " LIMIT " & StartNum & "," & PageRows
         GSData = objMysql.query_mysql(GoodsSQL, "all", MsgBoxResult.No)
         ColorKey = Val(FillMode)
         ' -2 colours each cell from MyColorData by its 0-based position. A value of 0 or more uses
@@ -102,7 +101,6 @@ Partial Public Class Form_pos
         ' row gives LineHight 20 and puts the price at y 40.
         LineHight = Int(RowHight / 3)
         FixPos = New System.Drawing.Point(1, LineHight * 2)
-        LabelPos = FixPos
         For I = 0 To rows - 1
             For J = 0 To cols - 1
 
@@ -121,7 +119,7 @@ Partial Public Class Form_pos
                 TpanelName = "btn" & BtnNum
                 ' This must run before the new panel is added, so the old panel with the same name
                 ' is gone. It relies on the first call having added every cell.
-                If Page > 0 Then
+                If CallCount > 0 Then
                     TLPobj.Controls.Item(TpanelName).Dispose()
                 End If
 
@@ -129,7 +127,7 @@ Partial Public Class Form_pos
                 tpanel.Name = TpanelName
                 tpanel.Width = ColWidth
                 tpanel.Height = RowHight
-                tpanel.Margin = btnGrid
+                tpanel.Margin = btnPadding
                 If ColorMode = 2 Then
                     tpanel.BackColor = BackColor
                 ElseIf ColorMode = 1 Then
@@ -155,7 +153,7 @@ Partial Public Class Form_pos
                     tpanel.Controls.Add(LBLO)
 
                     LBLO = New System.Windows.Forms.Label
-                    LBLO.Location = LabelPos
+                    LBLO.Location = FixPos
                     LBLO.Name = TpanelName & "L2"
                     LBLO.Width = tpanel.Width
                     LBLO.Text = "$ " & PriceStr
@@ -171,36 +169,36 @@ Partial Public Class Form_pos
             Next
 
         Next
-        If Page = 0 Then
+        If CallCount = 0 Then
             ' The size is 2 pixels plus each row or column size plus the border width.
             TLPobj.Size = New System.Drawing.Size(StratupW, StratupH)
         End If
 
-        If StartRow = 1 And StartRow = ListCount Then
+        If Page = 1 And Page = Maxpage Then
             btn_up.Tag = 0
             btn_np.Tag = 0
             btn_up.Enabled = False
             btn_np.Enabled = False
-        ElseIf StartRow = 1 Then
+        ElseIf Page = 1 Then
             ' On page 1 the up button stays disabled but keeps the last page as its target.
-            btn_up.Tag = ListCount
+            btn_up.Tag = Maxpage
             btn_up.Enabled = False
-            btn_np.Tag = StartRow + 1
+            btn_np.Tag = Page + 1
             btn_np.Enabled = True
         Else
-            btn_up.Tag = StartRow - 1
+            btn_up.Tag = Page - 1
             btn_up.Enabled = True
-            If StartRow = ListCount Then
+            If Page = Maxpage Then
                 btn_np.Tag = 1
                 btn_np.Enabled = False
             Else
-                btn_np.Tag = StartRow + 1
+                btn_np.Tag = Page + 1
                 btn_np.Enabled = True
             End If
         End If
-        Page = Page + 1
+        CallCount = CallCount + 1
         ' Stores the clamped page so later calls see the page actually shown.
-        GS_SetData("Page") = StartRow
+        GS_SetData("Page") = Page
         RunPosKeyFunc("ChgFocus")
 
         Return ""
