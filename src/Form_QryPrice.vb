@@ -21,11 +21,11 @@ Public Class Form_QryPrice
     End Sub
 
     Private Sub Form_QryPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        Dim i_cDot As Boolean
-        Dim inkey, AllowInp, MainString, StrLength
+        Dim IsAlpha As Boolean
+        Dim inkey, KeyHandled, DotPos, StrLength
 
         inkey = Asc(e.KeyChar)
-        AllowInp = False
+        KeyHandled = False
         With MainInputVar
             StrLength = Len(Trim(.Text))
         End With
@@ -49,62 +49,62 @@ Public Class Form_QryPrice
                     ' Input clears after each lookup while the result stays shown.
                     MainInputVar.Text = ""
                 End If
-                AllowInp = True
+                KeyHandled = True
             Case 27
                 MainInputVar.Text = ""
-                AllowInp = True
+                KeyHandled = True
             ' Apostrophe and backslash are always swallowed.
             Case 39
-                AllowInp = True
+                KeyHandled = True
             Case 92
-                AllowInp = True
+                KeyHandled = True
             Case Else
                 ' A focused text box receives keys itself. Otherwise letters and digits are
                 ' appended here, '.' only once and never first, '-' only first, and other keys are
                 ' dropped.
                 If MainInputVar.Focused = False Then
-                    i_cDot = (((inkey >= 65) And (inkey <= 90)) Or ((inkey >= 97) And (inkey <= 122)))
+                    IsAlpha = (((inkey >= 65) And (inkey <= 90)) Or ((inkey >= 97) And (inkey <= 122)))
 
 
-                    If (((i_cDot = False) And (IsNumeric(e.KeyChar) = False) And (Not (inkey = 46)) And (Not (inkey = 8)) And (Not (inkey = 45)))) Then
-                        AllowInp = True
+                    If (((IsAlpha = False) And (IsNumeric(e.KeyChar) = False) And (Not (inkey = 46)) And (Not (inkey = 8)) And (Not (inkey = 45)))) Then
+                        KeyHandled = True
                     ElseIf (inkey = 46) Then
-                        MainString = InStr(MainInputVar.Text, ".")
+                        DotPos = InStr(MainInputVar.Text, ".")
                         If (StrLength = 0) Then
-                            AllowInp = True
-                        ElseIf (MainString = 0) Then
+                            KeyHandled = True
+                        ElseIf (DotPos = 0) Then
                             MainInputVar.Text = MainInputVar.Text & e.KeyChar
-                            AllowInp = False
+                            KeyHandled = False
                         Else
-                            AllowInp = True
+                            KeyHandled = True
                         End If
                     ElseIf (inkey = 45) Then
                         If (StrLength = 0) Then
                             MainInputVar.Text = MainInputVar.Text & e.KeyChar
-                            AllowInp = False
+                            KeyHandled = False
                         Else
-                            AllowInp = True
+                            KeyHandled = True
                         End If
                     ElseIf (inkey = 8) Then
                         ' StrLength counts trimmed text.
                         If (StrLength > 0) Then
                             MainInputVar.Text = Mid(MainInputVar.Text, 1, StrLength - 1)
                         End If
-                        AllowInp = True
+                        KeyHandled = True
                     Else
                         MainInputVar.Text = MainInputVar.Text & e.KeyChar
-                        AllowInp = False
+                        KeyHandled = False
                     End If
 
 
                 Else
-                    AllowInp = False
+                    KeyHandled = False
                 End If
         End Select
 
         ' True swallows the key and False lets it reach the focused control, so characters
         ' appended by hand above use False.
-        e.Handled = AllowInp '輸入時不處理
+        e.Handled = KeyHandled '輸入時不處理
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -7,9 +7,9 @@ Partial Public Class Form_pos
 
     Private Sub Form_pos_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim KEY As Object
-        Dim chk As Object
+        Dim KeyHandled As Object
         KEY = Asc(e.KeyChar)
-        chk = False
+        KeyHandled = False
 
         With MainInputVar
             Dim LenOfinput As Object = Len(Trim(.Text))
@@ -41,15 +41,15 @@ Partial Public Class Form_pos
                         .Text = ""
                     End If
 
-                    chk = True
+                    KeyHandled = True
                 Case 27 ''clearText
                     .Text = ""
-                    chk = True
+                    KeyHandled = True
                 Case 39
-                    chk = True
+                    KeyHandled = True
 
                 Case 92
-                    chk = True
+                    KeyHandled = True
                 Case Else
                     ' The form builds the input text itself only while the input box lacks focus.
                     ' When the box has focus, it takes keys on its own.
@@ -57,41 +57,41 @@ Partial Public Class Form_pos
                         Dim IsAlpha As Boolean
                         IsAlpha = (KEY >= 65 And KEY <= 90) Or (KEY >= 97 And KEY <= 122)
                         If Not IsAlpha And Not IsNumeric(e.KeyChar) And KEY <> 46 And KEY <> 8 And KEY <> 45 Then
-                            chk = True
+                            KeyHandled = True
                         ElseIf KEY = 46 Then
                             DotPos = InStr(.Text, ".")
                             If LenOfinput = 0 Then
-                                chk = True
+                                KeyHandled = True
                             ElseIf DotPos = 0 Then
                                 .Text = .Text & e.KeyChar
-                                chk = False
+                                KeyHandled = False
                             Else
-                                chk = True
+                                KeyHandled = True
                             End If
                         ElseIf KEY = 45 Then
                             If LenOfinput = 0 Then
                                 .Text = .Text & e.KeyChar
-                                chk = False
+                                KeyHandled = False
                             Else
-                                chk = True
+                                KeyHandled = True
                             End If
                         ElseIf KEY = 8 Then
                             If LenOfinput > 0 Then
                                 .Text = Mid(.Text, 1, LenOfinput - 1)
                             End If
-                            chk = True
+                            KeyHandled = True
                         Else
                             .Text = .Text & e.KeyChar
-                            chk = False
+                            KeyHandled = False
                         End If
                     Else
-                        chk = False
+                        KeyHandled = False
                     End If
             End Select
         End With
         ' True stops the key from reaching the focused control. False lets it through, so the
         ' input box still gets keys when it has focus.
-        e.Handled = chk
+        e.Handled = KeyHandled
     End Sub
     Public Sub ClassKbFunc(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim stat As Object
@@ -115,11 +115,9 @@ Partial Public Class Form_pos
     End Sub
 
     Public Sub ClassKbFunc_Page(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim cate_tag As Object
         Dim Page As Object
 
         MainInputVar.Text = ""
-        cate_tag = Trim(sender.text)
         Page = Val(sender.tag)
         ' Val gives 0 for an empty or non-numeric Tag, so such buttons do nothing.
         If Page = 0 Then
@@ -130,12 +128,10 @@ Partial Public Class Form_pos
     End Sub
 
     Public Sub GoodsKbFunc(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim cate_tag As Object
         Dim InpData As Dictionary(Of String, String)
         Dim data() As String
 
         MainInputVar.Text = ""
-        cate_tag = Trim(sender.text)
         data = Split(sender.tag, PipeStr)
 
         InpData = New Dictionary(Of String, String)
@@ -147,11 +143,9 @@ Partial Public Class Form_pos
     End Sub
 
     Public Sub GoodsKbFunc_Page(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim cate_tag As Object
         Dim Page As Object
 
         MainInputVar.Text = ""
-        cate_tag = Trim(sender.text)
         Page = Val(sender.tag)
         If Page = 0 Then
             Exit Sub
@@ -165,8 +159,6 @@ Partial Public Class Form_pos
         Dim PrintRank As Object
         Dim base As Object
         Dim RankText As Object
-        Dim TextBoxVar
-        TextBoxVar = TextBox_print_rank
         Dim rs_conf As Dictionary(Of String, Object)
         Dim rank As Object
         PrintRank = _MyConfig.get_config("PosPrintRank", "cont1")
@@ -189,7 +181,7 @@ Partial Public Class Form_pos
         Else
             RankText = base & Format(Val(PrintRank), "0000")
         End If
-        TextBoxVar.text = RankText
+        TextBox_print_rank.Text = RankText
         Return ""
     End Function
 

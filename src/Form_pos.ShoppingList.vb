@@ -8,12 +8,9 @@ Partial Public Class Form_pos
     ''' same branch. Every command except init works through a TshopCar bound to ListView_buy.
     ''' </summary>
     Public Sub setShoping(ByVal com, ByVal obj)
-        Dim ns As Object = Nothing
-        Dim str As Object = obj '輸入欄位傳值
-        Dim str2 As Object = ListView_buy
-        Dim txt As Object = MainInputVar 'textBox
+        Dim shopcar As Object = Nothing
         If Not com.ToLower = "init" Then
-            ns = New TshopCar(Me, str2)
+            shopcar = New TshopCar(Me, ListView_buy)
         End If
         Select Case com.ToLower
             Case "init"
@@ -39,27 +36,27 @@ Partial Public Class Form_pos
 
                 Label_paymoney_til.Text = _LANGDATA("COLLECTIONSS")
 
-                str2.MultiSelect = False '不可多選
-                str2.View = View.Details
-                str2.GridLines = True 'gridline
-                str2.FullRowSelect = True '選行
-                str2.HeaderStyle = ColumnHeaderStyle.None '沒有head
-                str2.BackColor = BackColor
+                ListView_buy.MultiSelect = False '不可多選
+                ListView_buy.View = View.Details
+                ListView_buy.GridLines = True 'gridline
+                ListView_buy.FullRowSelect = True '選行
+                ListView_buy.HeaderStyle = ColumnHeaderStyle.None '沒有head
+                ListView_buy.BackColor = BackColor
                 Panel_pay.BackColor = BackColor
 
 
                 ' Ten rows of 32 px plus a 12.8 px margin, about 333 px. Panel_pay is placed under
                 ' this height, so the height must be set first.
-                str2.Height = imgsize * 10 + (imgsize * 0.4)
-                Panel_pay.Location = New Point(str2.Location.X, str2.Location.Y + str2.Height + 3)
-                str2.HideSelection = False
+                ListView_buy.Height = imgsize * 10 + (imgsize * 0.4)
+                Panel_pay.Location = New Point(ListView_buy.Location.X, ListView_buy.Location.Y + ListView_buy.Height + 3)
+                ListView_buy.HideSelection = False
                 ' Clear also removes columns, so calling init again does not add a second set of
                 ' columns.
-                str2.Clear()
+                ListView_buy.Clear()
                 Dim imgs As New ImageList()
                 ' A 1 px wide image list only sets each row's height to 32 px.
                 imgs.ImageSize = New Size(1, imgsize) '設定清單大小
-                str2.SmallImageList = imgs
+                ListView_buy.SmallImageList = imgs
 
                 '---設定欄位寬度(未填滿整個LIST的憋一欄挹入最寬欄位
                 col_0.Width = 40 '項
@@ -76,16 +73,16 @@ Partial Public Class Form_pos
                 col_4.Width = 90 '金額
                 col_4.Text = "金額"
                 col_4.TextAlign = HorizontalAlignment.Right
-                str2.Columns.Add(col_0)
-                str2.Columns.Add(col_1)
-                str2.Columns.Add(col_2)
-                str2.Columns.Add(col_3)
-                str2.Columns.Add(col_4)
+                ListView_buy.Columns.Add(col_0)
+                ListView_buy.Columns.Add(col_1)
+                ListView_buy.Columns.Add(col_2)
+                ListView_buy.Columns.Add(col_3)
+                ListView_buy.Columns.Add(col_4)
             Case "add"
-                ns.addItem(str)
+                shopcar.addItem(obj)
             Case "clean" '清除
-                ns.cleanItem()
-                txt.text = "" '客戶代號
+                shopcar.cleanItem()
+                MainInputVar.Text = "" '客戶代號
                 TextBox_UNO.Text = ""
                 TextBox_invoice_sn.Text = ""
                 Label_Smoney_val.Text = 0 '小計
@@ -94,24 +91,23 @@ Partial Public Class Form_pos
                 Label_paymoney_val.Text = 0 '應收
                 SetCust(Nothing)
             Case "del"
-                ns.delItem(Trim(_LANGDATA("CHOICEDELITEM")))
+                shopcar.delItem(Trim(_LANGDATA("CHOICEDELITEM")))
             Case "return_goods" '退貨
-                ns.return_goods(Trim(_LANGDATA("CHOICERGITEM")))
+                shopcar.return_goods(Trim(_LANGDATA("CHOICERGITEM")))
             Case "updatepayinfo" '更新消費總價
                 Dim lstc As Object
                 Dim ic As Object
                 Dim i As Object
-                Dim pmoney As Object '回傳的本單所得
                 Dim sdischeck As Object
                 Dim odischeck As Object
-                lstc = str2.Items.Count
+                lstc = ListView_buy.Items.Count
                 ic = 0
                 '--商品合計
                 For i = 0 To lstc - 1
                     ' The subtotal sums column 4 (amount) of every row. Row numbers are rewritten
                     ' as 1..n so they stay in sequence after deletions.
-                    ic = ic + Val(str2.Items(i).SubItems.Item(4).Text)
-                    str2.Items(i).text = i + 1
+                    ic = ic + Val(ListView_buy.Items(i).SubItems.Item(4).Text)
+                    ListView_buy.Items(i).text = i + 1
                 Next
                 ' The amount due is the subtotal minus both discounts, for example 1000 - 50 - 100
                 ' = 850. Both discounts are re-read from their labels on every call.
@@ -125,17 +121,17 @@ Partial Public Class Form_pos
                 '----實收金額
                 Label_paymoney_val.Text = ic - sdischeck - odischeck
 
-                txt.text = "" '清空其他輸入欄
+                MainInputVar.Text = "" '清空其他輸入欄
             Case "discount_input" '折扣設定--------------------開始
                 Dim discheck As Object
-                discheck = Val(txt.text)  '把輸入欄的值傳過來
+                discheck = Val(MainInputVar.Text)  '把輸入欄的值傳過來
                 Label_Sdiscount_val.Text = discheck '顯示於折扣(SHOPING)
 
                 setShoping("UpdatePayInfo", "")
             Case "shoping_discount"
                 '---所有金額調整為整數
                 Dim shopdischeck As Object, MoneyT As Object
-                shopdischeck = Val(txt.text) '把輸入欄的值傳過來
+                shopdischeck = Val(MainInputVar.Text) '把輸入欄的值傳過來
                 MoneyT = Val(Label_Smoney_val.Text)
                 ' The percentage applies to the current subtotal and is floored, for example 15 on
                 ' 1234 gives 185.1, shown as 185.
@@ -143,7 +139,7 @@ Partial Public Class Form_pos
                 setShoping("UpdatePayInfo", "")
 
             Case "moneycheckout"
-                If str2.Items.Count = 0 Then
+                If ListView_buy.Items.Count = 0 Then
                     MsgBox(_LANGDATA("SHOPCARISNULL"))
                     Exit Sub
 
@@ -151,7 +147,7 @@ Partial Public Class Form_pos
                     Dim pmoney As Object
 
 
-                    pmoney = Val(txt.text) '直接付現---------
+                    pmoney = Val(MainInputVar.Text) '直接付現---------
                     ' A zero or non-numeric entry means the customer pays exactly the amount due.
                     If pmoney = 0 Then '設定為0時預設實收金額
                         pmoney = Label_paymoney_val.Text
@@ -177,9 +173,9 @@ Partial Public Class Form_pos
                 End If
 
             Case "moneycheckout_save" '存入資料庫-------------------------------------
-                Dim lstc = str2.Items
+                Dim lstc = ListView_buy.Items
                 Dim lstc_c = lstc.Count
-                Dim i, ii As Object
+                Dim i As Object
                 Dim sql = ""
                 Dim applytype_o As Object '只為了放入stock改多動
                 sql = "SELECT * FROM goods_out_main ORDER BY om_no DESC LIMIT 0,1"
