@@ -7,7 +7,7 @@ Public Class Form_DAYCHECKOUT
         Me.Close()
     End Sub
 
-    Private Sub Form_CHECK_ACCOUNTS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form_DAYCHECKOUT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Location = New Point((Form_pos.Width - Me.Size.Width) / 2, (Form_pos.Height - Me.Size.Height) / 2)
         Tag = 0
         Dim strSQL, drSet
