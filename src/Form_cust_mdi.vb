@@ -1,3 +1,5 @@
+Imports MySql.Data.MySqlClient
+
 Public Class Form_cust_mdi
 
     Public ct_sn
@@ -70,7 +72,7 @@ Public Class Form_cust_mdi
 
         err_str = objMysql.query_mysql(sql, "", MsgBoxResult.Yes, p)
 
-        If my_SQLHandling(err_str, 1062, Form_cust.no_str & _LANGDATA("HASEXISTED")) = 0 Then
+        If my_SQLHandling(err_str, MySqlErrorCode.DuplicateKeyEntry, Form_cust.no_str & _LANGDATA("HASEXISTED")) = 0 Then
             Form_cust.update_list(next_page)
             Me.Close()
         End If

@@ -62,7 +62,7 @@ Public Class Form_gcm_mdi
 
     Private Sub Button1_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1_save.Click
 
-        Dim bb, sqlstr_a As String, next_page As Integer, msg_str, err_str
+        Dim strSQL, sqlstr_a As String, next_page As Integer, msg_str, err_str
 
         If Trim(TextBox_ca_idx.Text) = "" Then
             MsgBox(_LANGDATA("PLEASEINPUT") & _LANGDATA("RANK0"))
@@ -85,20 +85,20 @@ Public Class Form_gcm_mdi
         If ca_sn = 0 Then
             ' ca_sn is 0 only for a new entry (set in Load). A new row sends the list back to page
             ' 1, while an edit keeps the current page.
-            bb = "INSERT INTO " & now_tab & " SET "
-            bb += sqlstr_a
+            strSQL = "INSERT INTO " & now_tab & " SET "
+            strSQL += sqlstr_a
             next_page = 1
         Else
-            bb = "UPDATE " & now_tab & " SET "
-            bb += sqlstr_a
-            bb += " WHERE ca_sn=trim('" & ca_sn & "')"
+            strSQL = "UPDATE " & now_tab & " SET "
+            strSQL += sqlstr_a
+            strSQL += " WHERE ca_sn=trim('" & ca_sn & "')"
             next_page = Form_goods_cat_main.now_Page
         End If
 
-        err_str = objMysql.query_mysql(bb, "", vbYes)
-        ' 1062 is MySQL's duplicate-key error, reported as "already exists". The form refreshes
+        err_str = objMysql.query_mysql(strSQL, "", vbYes)
+        ' A duplicate key is reported as "already exists". The form refreshes
         ' and closes only when this returns 0, so on any error it stays open for correction.
-        msg_str = my_SQLHandling(err_str, 1062, name_str & _LANGDATA("HASEXISTED"))
+        msg_str = my_SQLHandling(err_str, MySqlErrorCode.DuplicateKeyEntry, name_str & _LANGDATA("HASEXISTED"))
 
         If msg_str = 0 Then
 
@@ -111,16 +111,16 @@ Public Class Form_gcm_mdi
 
     Private Sub Button_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_del.Click
 
-        Dim msg_str, msg_bb
+        Dim msg_str, ans
 
         msg_str = _LANGDATA("DELNOTRESTORE") & "," + vbNewLine + vbNewLine
 
         msg_str += _LANGDATA("CAT_MAIN") & _LANGDATA("DELMSG0") & vbNewLine & vbNewLine
 
         msg_str += _LANGDATA("DELSURE")
-        msg_bb = MsgBox(msg_str, vbYesNo)
+        ans = MsgBox(msg_str, vbYesNo)
 
-        If msg_bb = vbYes Then
+        If ans = vbYes Then
 
             msg_str = "DELETE FROM " & now_tab & " WHERE ca_sn=trim('" & ca_sn & "')"
 

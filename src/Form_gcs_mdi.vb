@@ -81,29 +81,29 @@ Public Class Form_gcs_mdi
         set_str = set_str & ",c2_idx=trim('" & MySqlHelper.EscapeString(TextBox_c2_idx.Text) & "') "
         set_str = set_str & ",c2_name=trim('" & MySqlHelper.EscapeString(TextBox_c2_name.Text) & "') "
 
-        Dim a_str As String
+        Dim strSQL As String
         Dim go_page As Integer
 
         ' c2_sn is 0 only for a new entry, set in Load when not in "mdi" mode. New entries reload
         ' page 1 and edits keep the current page.
         If c2_sn = 0 Then
-            a_str = "INSERT INTO " & now_tab & " SET "
-            a_str = a_str & set_str
+            strSQL = "INSERT INTO " & now_tab & " SET "
+            strSQL = strSQL & set_str
             go_page = 1
         Else
-            a_str = "UPDATE " & now_tab & " SET "
-            a_str = a_str & set_str
-            a_str = a_str & " WHERE c2_sn=trim('" & c2_sn & "')"
+            strSQL = "UPDATE " & now_tab & " SET "
+            strSQL = strSQL & set_str
+            strSQL = strSQL & " WHERE c2_sn=trim('" & c2_sn & "')"
             go_page = Form_goods_cat_main.now_Page2
         End If
         '//-----------------------------
         Dim result, alert_str
 
-        result = objMysql.query_mysql(a_str, "", vbYes) ' SAVE_MODE
-        ' 1062 is the MySQL duplicate-key error, shown as "name already exists". The window closes
+        result = objMysql.query_mysql(strSQL, "", vbYes) ' SAVE_MODE
+        ' A duplicate key is shown as "name already exists". The window closes
         ' and the list refreshes only when this returns 0, so on failure the user can correct the
         ' input.
-        alert_str = my_SQLHandling(result, 1062, name_str & _LANGDATA("HASEXISTED"))
+        alert_str = my_SQLHandling(result, MySqlErrorCode.DuplicateKeyEntry, name_str & _LANGDATA("HASEXISTED"))
 
         If alert_str = 0 Then
             Form_goods_cat_main.update_gcs_list(go_page)
@@ -121,10 +121,10 @@ Public Class Form_gcs_mdi
         Dim del_ck = MsgBox(del_msg, MsgBoxStyle.YesNo)
         ' Deletes only after the user answers Yes.
         If del_ck = vbYes Then
-            Dim a_str As String
-            a_str = "DELETE FROM " & now_tab & " WHERE c2_sn=trim('" & c2_sn & "')"
+            Dim strSQL As String
+            strSQL = "DELETE FROM " & now_tab & " WHERE c2_sn=trim('" & c2_sn & "')"
 
-            objMysql.query_mysql(a_str, "", vbNo)
+            objMysql.query_mysql(strSQL, "", vbNo)
             Form_goods_cat_main.update_gcs_list(Form_goods_cat_main.now_Page2)
             Me.Close()
         End If

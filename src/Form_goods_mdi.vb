@@ -139,7 +139,7 @@ Public Class Form_goods_mdi
         If ComboBox_gcm.SelectedIndex >= 0 Then SelGcm = TryCast(ComboBox_gcm.Items(ComboBox_gcm.SelectedIndex), MyChkbItem)
         If ComboBox_gcs.SelectedIndex >= 0 Then SelGcs = TryCast(ComboBox_gcs.Items(ComboBox_gcs.SelectedIndex), MyChkbItem)
         Dim csn As Object, c2sn As Object
-        Dim value_c, sql As String, qmy As Object, mysql_msg
+        Dim strSQL, sql As String, result As Object, mysql_msg
         Dim show_value
         Dim page_mode As Integer
 
@@ -191,19 +191,19 @@ Public Class Form_goods_mdi
         sql = sql & ",gs_unit=trim('" & MySqlHelper.EscapeString(Me.TextBox_gs_unit.Text) & "') "
         sql = sql & ",gs_ps=trim('" & MySqlHelper.EscapeString(Me.TextBox_gs_ps.Text) & "') "
         If gs_sn = 0 Then
-            value_c = "INSERT INTO " & now_tab & " SET "
-            value_c = value_c & sql
+            strSQL = "INSERT INTO " & now_tab & " SET "
+            strSQL = strSQL & sql
             ' A new row goes to page 1, while an update keeps the current page.
             page_mode = 1 '新增到第一頁
         Else
-            value_c = "UPDATE " & now_tab & " SET "
-            value_c = value_c & sql
-            value_c = value_c & " WHERE gs_sn=trim('" & gs_sn & "')"
+            strSQL = "UPDATE " & now_tab & " SET "
+            strSQL = strSQL & sql
+            strSQL = strSQL & " WHERE gs_sn=trim('" & gs_sn & "')"
             page_mode = Form_goods.now_Page   '當前頁面
         End If
-        qmy = objMysql.query_mysql(value_c, "", MsgBoxResult.Yes)
-        ' 1062 is MySQL's duplicate-key error, reported as an existing ID.
-        mysql_msg = my_SQLHandling(qmy, 1062, lang_id & _LANGDATA("HASEXISTED"))
+        result = objMysql.query_mysql(strSQL, "", MsgBoxResult.Yes)
+        ' A duplicate key is reported as an existing ID.
+        mysql_msg = my_SQLHandling(result, MySqlErrorCode.DuplicateKeyEntry, lang_id & _LANGDATA("HASEXISTED"))
 
         ' On any other result the dialog stays open with its entries kept.
         If mysql_msg = 0 Then

@@ -101,13 +101,13 @@ Public Class Form_member_mdi
                 End If
             Next
             strset &= ",ur_power =trim('" & str_pow & "') "
-            Dim imemo_quit
+            Dim quit_value
             If CheckBox_quit.Checked Then
-                imemo_quit = 1
+                quit_value = 1
             Else
-                imemo_quit = 0
+                quit_value = 0
             End If
-            strset &= ",ur_quit =" & imemo_quit & " "
+            strset &= ",ur_quit =" & quit_value & " "
 
             Dim strSQL As String
             Dim go_page As Integer
@@ -123,12 +123,12 @@ Public Class Form_member_mdi
             End If
 
 
-            Dim tmp = objMysql.query_mysql(strSQL, "", MsgBoxResult.Yes)
-            Dim temp_HerrorCode
+            Dim result = objMysql.query_mysql(strSQL, "", MsgBoxResult.Yes)
+            Dim err_code
             '-----------------------------------------
-            temp_HerrorCode = my_SQLHandling(tmp, 1062, _LANGDATA("ACCOUNTID") + _LANGDATA("HASEXISTED"))
+            err_code = my_SQLHandling(result, MySqlErrorCode.DuplicateKeyEntry, _LANGDATA("ACCOUNTID") + _LANGDATA("HASEXISTED"))
 
-            If temp_HerrorCode = 0 Then
+            If err_code = 0 Then
                 Form_member.update_list(go_page)
                 Me.Close()
             End If
@@ -204,7 +204,7 @@ Public Class Form_member_mdi
     Public Function upd_power(ByVal PwrAry) As Object
         Dim cnt_menu = 1
         For Each mkey In Menu_info
-            Dim tmp As CheckBox = CType(GroupBox1.Controls.Item("CheckBox" & cnt_menu), CheckBox)
+            Dim tmp As CheckBox = GroupBox1.Controls.Item("CheckBox" & cnt_menu)
             If Filter(PwrAry, mkey.key, True, CompareMethod.Text).Length > 0 Then
                 tmp.Checked = True
                 Pow_tmp(mkey.key) = True
