@@ -26,7 +26,7 @@ Public Class Form_SELLREPORT
         Me.MdiParent = My.Forms.main_win
         Me.WindowState = FormWindowState.Maximized
 
-        Dim Right_tabel = DataGridViewContentAlignment.MiddleRight
+        Dim DataGridViewContentAlignmentRight = DataGridViewContentAlignment.MiddleRight
 
         DateTimePicker_S.CustomFormat = _MyConfig.get_config("DataFromat", "")
         DateTimePicker_S.Format = DateTimePickerFormat.Custom
@@ -83,29 +83,29 @@ Public Class Form_SELLREPORT
         DataGridView_list.Columns("om_money").Width = 60
         DataGridView_list.Columns("om_money").HeaderText = _LANGDATA("AMOUNT1")
         DGVHeaderInfo("om_money") = DataGridView_list.Columns("om_money").HeaderText
-        DataGridView_list.Columns("om_money").HeaderCell.Style.Alignment = Right_tabel
-        DataGridView_list.Columns("om_money").DefaultCellStyle.Alignment = Right_tabel
+        DataGridView_list.Columns("om_money").HeaderCell.Style.Alignment = DataGridViewContentAlignmentRight
+        DataGridView_list.Columns("om_money").DefaultCellStyle.Alignment = DataGridViewContentAlignmentRight
 
         DataGridView_list.Columns("om_Odiscount").DisplayIndex = 5
         DataGridView_list.Columns("om_Odiscount").Width = 60
         DataGridView_list.Columns("om_Odiscount").HeaderText = _LANGDATA("SHOPING_DISCOUNT")
         DGVHeaderInfo("om_Odiscount") = DataGridView_list.Columns("om_Odiscount").HeaderText
-        DataGridView_list.Columns("om_Odiscount").HeaderCell.Style.Alignment = Right_tabel
-        DataGridView_list.Columns("om_Odiscount").DefaultCellStyle.Alignment = Right_tabel
+        DataGridView_list.Columns("om_Odiscount").HeaderCell.Style.Alignment = DataGridViewContentAlignmentRight
+        DataGridView_list.Columns("om_Odiscount").DefaultCellStyle.Alignment = DataGridViewContentAlignmentRight
 
         DataGridView_list.Columns("om_Sdiscount").DisplayIndex = 6
         DataGridView_list.Columns("om_Sdiscount").Width = 60
         DataGridView_list.Columns("om_Sdiscount").HeaderText = _LANGDATA("DISCOUNT_INPUT")
         DGVHeaderInfo("om_Sdiscount") = DataGridView_list.Columns("om_Sdiscount").HeaderText
-        DataGridView_list.Columns("om_Sdiscount").HeaderCell.Style.Alignment = Right_tabel
-        DataGridView_list.Columns("om_Sdiscount").DefaultCellStyle.Alignment = Right_tabel
+        DataGridView_list.Columns("om_Sdiscount").HeaderCell.Style.Alignment = DataGridViewContentAlignmentRight
+        DataGridView_list.Columns("om_Sdiscount").DefaultCellStyle.Alignment = DataGridViewContentAlignmentRight
 
         DataGridView_list.Columns("om_Smoney").DisplayIndex = 10
         DataGridView_list.Columns("om_Smoney").Width = 60
         DataGridView_list.Columns("om_Smoney").HeaderText = _LANGDATA("COLLECTIONSS")
         DGVHeaderInfo("om_Smoney") = DataGridView_list.Columns("om_Smoney").HeaderText
-        DataGridView_list.Columns("om_Smoney").HeaderCell.Style.Alignment = Right_tabel
-        DataGridView_list.Columns("om_Smoney").DefaultCellStyle.Alignment = Right_tabel
+        DataGridView_list.Columns("om_Smoney").HeaderCell.Style.Alignment = DataGridViewContentAlignmentRight
+        DataGridView_list.Columns("om_Smoney").DefaultCellStyle.Alignment = DataGridViewContentAlignmentRight
 
         ' Shows a number with a literal P and four digits, e.g. 7 becomes P0007. It only applies
         ' when the value is numeric.
@@ -309,14 +309,14 @@ Public Class Form_SELLREPORT
     End Function
 
     Public Function my_DataBindingComplete(ByVal DGVobj) As Object
-        Dim j, cus_name, maxi, dgvAllobj
+        Dim j, row_view, maxi, dgvAllobj
 
         maxi = DGVobj.RowCount
         dgvAllobj = DGVobj.Rows
         For j = 0 To maxi - 1
-            cus_name = CType(dgvAllobj(j).DataBoundItem, DataRowView)
-            If cus_name("ct_sn") = -1 Then
-                cus_name("ct_name") = _LANGDATA("DEFAULTCUST")
+            row_view = dgvAllobj(j).DataBoundItem
+            If row_view("ct_sn") = -1 Then
+                row_view("ct_name") = _LANGDATA("DEFAULTCUST")
             End If
         Next
 

@@ -130,25 +130,25 @@ Public Class Form_goods
     ''' </summary>
     Function update_list(ByVal page, ByVal subWhere)
         Dim NowPage
-        Dim temp_PageRec = Me.list_PageRec
-        Dim temp1 As Integer
+        Dim now_Page_Rec = Me.list_PageRec
+        Dim now_Start As Integer
         Dim mydata As New DataSet
-        Dim temp = ""
-        Dim tmp_where, temp2
+        Dim query_str = ""
+        Dim tmp_where, total_pages
         If subWhere = "" Then
             tmp_where = now_Where
         Else
             tmp_where = now_Where & subWhere
         End If
-        temp = "SELECT count(*) FROM " & now_tab & tmp_where
-        Me.now_Total_Rec = objMysql.query_mysql(temp, "one", MsgBoxResult.No)
-        temp2 = now_Total_Rec / temp_PageRec
+        query_str = "SELECT count(*) FROM " & now_tab & tmp_where
+        Me.now_Total_Rec = objMysql.query_mysql(query_str, "one", MsgBoxResult.No)
+        total_pages = now_Total_Rec / now_Page_Rec
         ' Rounds the page count up: 45 rows / 20 = 2.25 gives 3 pages, 40 rows gives 2, and 0 rows
         ' still gives 1 page.
-        If temp2 > Int(temp2) Then
-            Me.now_Total_Page = Int(temp2) + 1
+        If total_pages > Int(total_pages) Then
+            Me.now_Total_Page = Int(total_pages) + 1
         Else
-            Me.now_Total_Page = temp2
+            Me.now_Total_Page = total_pages
             If Me.now_Total_Page = 0 Then
                 Me.now_Total_Page = 1
             End If
@@ -158,15 +158,15 @@ Public Class Form_goods
             NowPage = Int(page)
             ' Row offset for LIMIT: page 3 with 20 rows per page starts at row 40, giving "LIMIT
             ' 40,20".
-            temp1 = (NowPage - 1) * temp_PageRec
+            now_Start = (NowPage - 1) * now_Page_Rec
         Else
             NowPage = 1
-            temp1 = 0
+            now_Start = 0
         End If
         now_Page = NowPage
         Me.Label_page.Text = _LANGDATA.Item("PAGE1") & ": " & NowPage & " / " & Me.now_Total_Page
-        temp = "SELECT * FROM " & now_tab & tmp_where & " ORDER BY gs_sn " & " LIMIT " & temp1 & "," & temp_PageRec
-        Me.now_Adapter = objMysql.query_mysql(temp, "Adapter", MsgBoxResult.No)
+        query_str = "SELECT * FROM " & now_tab & tmp_where & " ORDER BY gs_sn " & " LIMIT " & now_Start & "," & now_Page_Rec
+        Me.now_Adapter = objMysql.query_mysql(query_str, "Adapter", MsgBoxResult.No)
         now_Adapter.Fill(mydata, now_tab)
         Me.DataGridView_goods.DataSource = mydata.Tables(now_tab)
         ' The edit button is hidden when the current filter matches no rows.

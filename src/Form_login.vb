@@ -22,10 +22,10 @@ Public Class Form_login
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim result, Member_info, where_cmd, sql_cmd, data
+        Dim result, power_str, where_cmd, sql_cmd, data
         Dim db_link As String
         Dim power_list() As String
-        Dim loop_temp
+        Dim mkey
         Dim MEMBER_NAME, MEMBER_SN
         If Trim(TextBox_lid.Text) = "" Then
             MsgBox(_LANGDATA("PLEASEINPUT") & _LANGDATA("ACCOUNTID"))
@@ -41,7 +41,7 @@ Public Class Form_login
         where_cmd = ""
         sql_cmd = ""
         db_link = "pos_user"
-        Member_info = ""
+        power_str = ""
         MEMBER_NAME = ""
         MEMBER_SN = ""
         where_cmd = " WHERE ur_id=trim('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TextBox_lid.Text) & "') "
@@ -54,11 +54,11 @@ Public Class Form_login
         Else
             ' a password still stored as typed is stored hashed from now on
             If result(0)("ur_pwd") = Trim(TextBox_lpwd.Text) Then objMysql.query_mysql("UPDATE pos_user SET ur_pwd=@pwd WHERE ur_sn=@sn", "", MsgBoxResult.No, New Dictionary(Of String, Object) From {{"@pwd", PelratecUtil.HashPwd(TextBox_lpwd.Text)}, {"@sn", result(0)("ur_sn")}})
-            Member_info = Trim(result(0)("ur_power"))
+            power_str = Trim(result(0)("ur_power"))
             MEMBER_NAME = Trim(result(0)("ur_name"))
             MEMBER_SN = Trim(result(0)("ur_sn"))
 
-            If Member_info = "" Then
+            If power_str = "" Then
                 MsgBox(_LANGDATA("FORM_LOGIN_MSG_2"))
                 Exit Sub
             End If
@@ -67,13 +67,13 @@ Public Class Form_login
                 Exit Sub
             End If
         End If
-        power_list = Split(Member_info, ",")
-        For Each loop_temp In Menu_info
-            data = Filter(power_list, loop_temp.key, True, CompareMethod.Text)
+        power_list = Split(power_str, ",")
+        For Each mkey In Menu_info
+            data = Filter(power_list, mkey.key, True, CompareMethod.Text)
             If data.Length > 0 Then
-                Power_info.Item(loop_temp.key) = True
+                Power_info.Item(mkey.key) = True
             Else
-                Power_info.Item(loop_temp.key) = False
+                Power_info.Item(mkey.key) = False
             End If
 
         Next
