@@ -12,14 +12,12 @@ Public Class CreKeyBtn
     Dim TarPanel
     Dim TarForm
     Dim CreateMode
-    Dim KeyInfo As New Dictionary(Of String, String)
     Dim Mode_info As New Dictionary(Of String, Object)
     Dim Tar_Mode_info
     Dim Basic_Key_Set As New Dictionary(Of String, Object)
 
     Sub New(ByVal Form_Obj, ByVal Panel_obj, ByVal mode)
         Dim mainmode_local As New Dictionary(Of String, Object)
-        Dim TmpDic As New Dictionary(Of String, String)
         TarPanel = Panel_obj
         TarForm = Form_Obj
         CreateMode = mode
@@ -97,7 +95,7 @@ Public Class CreKeyBtn
 
     End Sub
     Private Function init()
-        Dim BtnClass As New Button()
+        Dim BtnClass As Button
         Dim xColumns = 9
         Dim yRows = 4
         Dim x_offset = 2

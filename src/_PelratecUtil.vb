@@ -1,7 +1,7 @@
 Public Class _PelratecUtil
 
     Public Function SetLang(ByVal mode)
-        Dim intLang, tmpStr, tmpArr
+        Dim intLang
         ' Stored value 2 means English, 1 Chinese (cn) and anything else, including a missing key,
         ' falls back to tw.
         intLang = Val(oIniInfo.GetIniValue("VER", "LANG"))
@@ -70,7 +70,7 @@ Public Class _PelratecUtil
 
     Public Function MyCloseDataGridViewSort(ByVal DGVobj As DataGridView, ByVal SetInfo As Object)
         DGVobj.AlternatingRowsDefaultCellStyle.BackColor = Color.AliceBlue
-        Dim records, colNum, i, mode
+        Dim i, mode
         Dim j = DGVobj.Columns.Count
         mode = DataGridViewColumnSortMode.NotSortable
         DGVobj.MultiSelect = False
@@ -229,30 +229,25 @@ Public Class _PelratecUtil
 
     'Draw a control onto the print page
     Public Function MyDraw(ByVal obj As Object, ByVal e As Printing.PrintPageEventArgs)
-        Dim RectF = New RectangleF(obj.Location.X, obj.Location.Y, obj.Width, obj.Height)
         Dim Boun = obj.Bounds
         Dim bmp As Bitmap
 
         '控件區
         If TypeOf obj Is Windows.Forms.Panel Then
-            Dim printctl As New Panel()
-            printctl = obj
+            Dim printctl As Panel = obj
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
             bmp.Dispose()
             MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         ElseIf TypeOf obj Is Windows.Forms.GroupBox Then
-            Dim printctl As New GroupBox()
-            printctl = obj
+            Dim printctl As GroupBox = obj
             bmp = New Bitmap(printctl.Width, printctl.Height)
             obj.DrawToBitmap(bmp, New Rectangle(0, 0, printctl.Width, printctl.Height))
             e.Graphics.DrawImage(bmp, Boun.left, Boun.top)
             bmp.Dispose()
             MyDrawChildren(printctl, e.Graphics, Boun.left, Boun.top)
         Else
-            Dim strFormat As StringFormat
-            strFormat = New StringFormat(StringFormatFlags.LineLimit)
 
             Dim brush As New SolidBrush(obj.ForeColor)
             e.Graphics.DrawString(obj.Text, obj.Font, brush, Boun)
