@@ -94,13 +94,13 @@ Partial Public Class Form_pos
             Return ""
         End If
 
-        Dim rs_msg = SchGoods(sn, "SN")
+        Dim rs_goods = SchGoods(sn, "SN")
         ' If the item lookup or the add fails, the error is dropped and the input is still cleared
         ' below.
         Try
 
             tmparr("SN") = sn
-            tmparr("NAME") = _LANGDATA(rs_msg("gs_name"))
+            tmparr("NAME") = _LANGDATA(rs_goods("gs_name"))
             tmparr("PRICE") = price
 
             setShoping("add", tmparr)

@@ -39,9 +39,9 @@ Public Class _PelratecUtil
     End Function
 
     Public Function SetPostArea()
-        Dim tmpStr, records, row, records2, row2, str
+        Dim tmpStr, records, row, records2, row2, a2_names
         Dim n1 As Integer = 0, n2 As Integer = 0
-        Dim struFielName
+        Dim a1_row
 
         '-- get narrow area --
         tmpStr = "SELECT * FROM post_a1 ORDER BY p1_sn "
@@ -49,20 +49,20 @@ Public Class _PelratecUtil
         ' PostA1 is filled from index 1, in p1_sn order.
         For Each row In records
             n1 += 1
-            struFielName = row.value
-            PostA1(n1) = struFielName("p1_name")
+            a1_row = row.value
+            PostA1(n1) = a1_row("p1_name")
 
             '-- get brod area --
             n2 = 0
-            tmpStr = "SELECT * FROM post_a2 WHERE p1_sn=" & struFielName("p1_sn") & " ORDER BY p1_sn "
+            tmpStr = "SELECT * FROM post_a2 WHERE p1_sn=" & a1_row("p1_sn") & " ORDER BY p1_sn "
             records2 = objMysql.query_mysql(tmpStr, "all", MsgBoxResult.No)
-            str = New Dictionary(Of String, String)
+            a2_names = New Dictionary(Of String, String)
             For Each row2 In records2
                 n2 += 1
-                str.add(n2, row2.value("p2_name"))
+                a2_names.add(n2, row2.value("p2_name"))
             Next
             ' Each narrow area's sub-areas are keyed by its name, numbered from 1.
-            PostA2.Add(PostA1(n1), str)
+            PostA2.Add(PostA1(n1), a2_names)
         Next
 
         Return ""
